@@ -4,12 +4,12 @@ Imports System.Text
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim TateguZahyouX1 As ArrayList
-    Dim TateguZahyouY1 As ArrayList
-    Dim TateguZahyouX2 As ArrayList
-    Dim TateguZahyouY2 As ArrayList
+    Dim TateguZahyouX1 As New ArrayList
+    Dim TateguZahyouY1 As New ArrayList
+    Dim TateguZahyouX2 As New ArrayList
+    Dim TateguZahyouY2 As New ArrayList
     Dim strTateguColor As String
-    Private strWriteBuff As StringBuilder
+    Private strWriteBuff As New StringBuilder
 
     Friend WithEvents RadioButton15 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton14 As System.Windows.Forms.RadioButton
@@ -54,8 +54,7 @@ Partial Public Class Form1
 
         End Select
 
-        ' Always "M", whatever strType is.
-        CalcTateguPoint("M")
+        CalcTateguPoint(strType)
 
         ' This is the midpoint of panel 0. For example, X1 = 0 and X2 = 1800 give 900.
         dblScX = (TateguZahyouX1.Item(0) + TateguZahyouX2.Item(0)) / 2

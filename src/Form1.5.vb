@@ -4,7 +4,8 @@ Imports System
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim FM1 As S_tenkaiClass
+    Dim FM1 As New S_tenkaiClass
+    Private jwc_Array As New jwc_tenp_read
 
     Private Sub ComboBox10_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox10.SelectedIndexChanged
         With FM1

@@ -3,6 +3,120 @@ Imports System.Text.RegularExpressions
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private Const ZERO As Double = 0.000001     '交点計算の許容誤差
+
+    Private blnTateguSelectFlag As Boolean      '欄間ありのときTrue
+    Private dblWide As Double                   '建具の幅
+    Private dblL_Hanare As Double               '基準線から建具の左端まで
+    Private blnKoshi_Success As Boolean         '腰高を図面から取得した
+    Private dbl_Koshi_H As Double               '腰高
+    Private blnMadoH_Success As Boolean         '窓高を図面から取得した
+    Private dbl_Mdo_H As Double                 '窓高
+    Private dblGakubuchiLx As Double            '額縁の左X
+    Private dblGakubuchiRx As Double            '額縁の右X
+
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        FM1.Init()
+
+        If jwc_Array.Jwc_Temp_Get(FM1.strFoldName & "jwc_temp.txt") = False Then
+            MsgBox("正常に【 jwc_temp.txt 】が読込出来ません。" & vbCrLf & vbCrLf & "このまま続けることができません。", MsgBoxStyle.Critical, Me.Text)
+            Me.Close()
+            Exit Sub
+        End If
+        FM1.Get_Color()
+
+        GetTateguWide()                 '2点から幅と左端を取得する
+        TextBox5.Text = dblWide
+        TextBox6.Text = dblWide
+        RanmaWideCalc()
+        WideCalc()
+        GetTateguFugou()                '文字から建具符号、腰高、窓高を取得する
+        Load_Setting()
+
+        Me.Text = FM1.strAplicationName  'タイトルバーにアプリケーション名を表示
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim strType_2 As String
+
+        strTateguColor = ComboBox10.SelectedIndex + 1
+        strKickColor = ComboBox5.SelectedIndex + 1
+        dblLR_WakuMitsuke = Val(TextBox13.Text)
+        dblUp_WakuMitsuke = Val(TextBox15.Text)
+        dblLu_WakuMitsuke = Val(TextBox16.Text)
+
+        If ComboBox15.SelectedIndex <> -1 Then
+            strWriteBuff.Append("ly" & StrConv(Hex(ComboBox15.SelectedIndex), VbStrConv.Lowercase, 0) & vbCrLf)
+        End If
+        strWriteBuff.Append("lc" & strTateguColor & vbCrLf)
+        strWriteBuff.Append("lt1" & vbCrLf)
+
+        ' The fitting code's first two letters: aluminium (AW, AD), fusuma (F-) or other.
+        Select Case StrConv(VBStrings.Mid(Label32.Text, 1, 2), VbStrConv.Uppercase)
+            Case "AW", "AD"
+                strType_2 = "AL"
+            Case "F-"
+                strType_2 = "F-"
+            Case Else
+                strType_2 = "O"
+        End Select
+
+        Select Case True
+            Case RadioButton1.Checked   '引違い
+                MakeHikitigai("M", strType_2)
+            Case RadioButton2.Checked   '4枚引違い
+                MakeForthHikitigai("M", strType_2)
+            Case RadioButton3.Checked   '引戸
+                MakeHiki("M", strType_2)
+            Case RadioButton4.Checked   '開き
+                MakeHiraki("M", strType_2)
+            Case RadioButton6.Checked   'FIX
+                MakeFix("M", strType_2)
+        End Select
+
+        If RadioButton29.Checked = True Then    '欄間あり
+            Select Case True
+                Case RadioButton20.Checked
+                    MakeFix("R", strType_2)
+                Case RadioButton21.Checked
+                    MakeHikitigai("R", strType_2)
+                Case RadioButton24.Checked
+                    MakeForthHikitigai("R", strType_2)
+                Case RadioButton25.Checked
+                    MakeHiraki("R", strType_2)
+            End Select
+        End If
+
+        Write_TempTextData()
+        Save_Setting()
+        Me.Close()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub RadioButton29_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton29.CheckedChanged
+        If RadioButton29.Checked = True Then
+            Option_On()
+            Opreater_True()
+        Else
+            Option_Off()
+            Opreater_False()
+        End If
+    End Sub
+
+    Private Sub NumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged, NumericUpDown2.ValueChanged
+        WideCalc()
+        RanmaWideCalc()
+    End Sub
+
+    Private Function ToHalfAdjust(ByVal dblValue As Double, ByVal intDigits As Integer) As Double
+        '四捨五入（0から遠い方へ）
+        Return Math.Round(dblValue, intDigits, MidpointRounding.AwayFromZero)
+    End Function
+
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox3.KeyPress, TextBox7.KeyPress, TextBox11.KeyPress, TextBox9.KeyPress, TextBox16.KeyPress, TextBox15.KeyPress, TextBox13.KeyPress, TextBox12.KeyPress, TextBox22.KeyPress, TextBox21.KeyPress, TextBox17.KeyPress
         ' Allows only control keys below space (such as Backspace), "-", "." and the digits. "/"
         ' sits between "." and "0", so it is rejected separately.
@@ -191,74 +305,6 @@ Partial Public Class Form1
 
     End Function
 
-    Private Function Get_S_tenkaiPointData() As Boolean
-
-        Get_S_tenkaiPointData = False
-
-        With FM1
-
-            Dim intFileNo As Integer
-            intFileNo = FreeFile()
-
-            Dim strBuff As String
-
-            ' FileClose with no argument in Finally closes every file opened with FileOpen, not
-            ' only this one.
-            Try
-
-                ' strFoldName must already end with a path separator, since the names are joined
-                ' directly.
-                FileOpen(intFileNo, .strFoldName & .strFileName & "_Point.dat", OpenMode.Input, OpenAccess.Read, OpenShare.LockWrite)
-
-                Do Until EOF(intFileNo)
-
-                    strBuff = LineInput(intFileNo)
-                    ' Field 0 is the "hp1" tag, and fields 1 and 2 are X and Y. If several lines
-                    ' match, the last one wins.
-                    If Strings.Left(strBuff, 3) = "hp1" Then
-                        'ポイント読み込み
-                        Dim arrstrGet() As String = Split2.b(strBuff, " ")
-                        '基準点座標を出力
-                        .dblReferencePointX = CDbl(arrstrGet(1))
-                        .dblReferencePointY = CDbl(arrstrGet(2))
-                    End If
-                    If Strings.Left(strBuff, 1) = " " Then
-                        'ライン読み込み
-                        Dim arrstrGet() As String = Split(LTrim(strBuff), " ")
-                        .dblReferenceLineX1 = CDbl(arrstrGet(0))
-                        .dblReferenceLineY1 = CDbl(arrstrGet(1))
-                        .dblReferenceLineX2 = CDbl(arrstrGet(2))
-                        .dblReferenceLineY2 = CDbl(arrstrGet(3))
-
-                    End If
-
-                Loop
-
-                ' Reached only when the whole file was read. A malformed field lands in the
-                ' general Catch and the result stays False.
-                Get_S_tenkaiPointData = True
-
-            Catch errA As System.IO.FileNotFoundException
-
-                MessageBox.Show("初期設定ファイル 【 " & .strFileName & _
-                                "_Point.dat 】 がありません。" & vbNewLine & vbNewLine & "【 " & .strFileName & _
-                                ".exe 】 と同じフォルダに【 " & .strFileName & _
-                               "_Point.dat 】が必要です。", Me.Text, _
-                                MessageBoxButtons.OK)
-
-            Catch errB As Exception
-                'ヒットしないエラーで停止の為
-                MessageBox.Show(errB.Message, Me.Text)
-
-            Finally
-                'オープンされているファイルのクローズ
-                FileClose()
-            End Try
-
-        End With
-
-    End Function
-
     Private Sub GetTateguWide()
         Dim jwc As jwc_tenp_read
         jwc = jwc_Array
@@ -268,11 +314,11 @@ Partial Public Class Form1
         Dim dblBackPerpendicular As Double
 
         dblCancelPerpendicular = _
-            GetPerpendicular.a((FM1.dblReferenceLineX1), (FM1.dblReferenceLineY1), _
+            GetPerpendicular.GetPerpendicular((FM1.dblReferenceLineX1), (FM1.dblReferenceLineY1), _
             (FM1.dblReferenceLineX2), (FM1.dblReferenceLineY2), jwc.JwcTempData.SudtHeader.strHp(1, 1), jwc.JwcTempData.SudtHeader.strHp(2, 1))
 
         dblBackPerpendicular = _
-            GetPerpendicular.a((FM1.dblReferenceLineX1), (FM1.dblReferenceLineY1), _
+            GetPerpendicular.GetPerpendicular((FM1.dblReferenceLineX1), (FM1.dblReferenceLineY1), _
             (FM1.dblReferenceLineX2), (FM1.dblReferenceLineY2), jwc.JwcTempData.SudtHeader.strHp(1, 2), jwc.JwcTempData.SudtHeader.strHp(2, 2))
 
         ' The subtraction is done in Decimal, which rounds each distance to 15 significant digits
@@ -557,10 +603,10 @@ Partial Public Class Form1
 
     Private Sub RanmaWideCalc()
         Dim decCount As Decimal = NumericUpDown2.Value
-        If Val(decCount.ToString) > 1 Then
+        If Val(decCount.ToString) >= 1 Then
             ' Splits TextBox5 into n equal parts with n−1 gaps of TextBox2 between them: 3000 with
-            ' a gap of 30 and 3 parts gives (3000 − 60) / 3 = 980. Below 2 parts, TextBox4 is left
-            ' unchanged.
+            ' a gap of 30 and 3 parts gives (3000 − 60) / 3 = 980. With one part the result equals
+            ' TextBox5.
             TextBox4.Text = (Val(TextBox5.Text) - Val(TextBox2.Text) * (Val(NumericUpDown2.Value.ToString) - 1)) / Val(NumericUpDown2.Value.ToString)
         End If
     End Sub
@@ -614,6 +660,99 @@ Partial Public Class Form1
 
     Private Sub TextBox11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox11.TextChanged
         TextBox7.Text = Val(TextBox6.Text) - Val(TextBox11.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Fills the four TateguZahyou lists with one rectangle per panel, from the left edge of the
+    ''' fitting: "M" the main part above the sill, "R" the transom above the transom bar.
+    ''' </summary>
+    Private Sub CalcTateguPoint(ByVal strType As String)
+        Dim intLoop As Integer
+        Dim intCount As Integer
+        Dim dblPanelWide As Double
+        Dim dblSukima As Double
+        Dim dblX As Double
+        Dim dblY1 As Double
+        Dim dblY2 As Double
+
+        TateguZahyouX1.Clear()
+        TateguZahyouY1.Clear()
+        TateguZahyouX2.Clear()
+        TateguZahyouY2.Clear()
+
+        If strType = "R" Then
+            intCount = Val(NumericUpDown2.Value.ToString)
+            dblPanelWide = Val(TextBox4.Text)
+            dblSukima = Val(TextBox2.Text)
+            dblY1 = FM1.dblReferencePointY + Val(TextBox19.Text) + Val(TextBox8.Text) + Val(TextBox17.Text)
+            dblY2 = dblY1 + Val(TextBox3.Text)
+        Else
+            intCount = Val(NumericUpDown1.Value.ToString)
+            dblPanelWide = Val(TextBox18.Text)
+            dblSukima = Val(TextBox9.Text)
+            dblY1 = FM1.dblReferencePointY + Val(TextBox19.Text)
+            dblY2 = dblY1 + Val(TextBox8.Text)
+        End If
+        If intCount < 1 Then intCount = 1
+
+        dblX = FM1.dblReferencePointX + dblL_Hanare
+        For intLoop = 0 To intCount - 1
+            TateguZahyouX1.Add(dblX)
+            TateguZahyouY1.Add(dblY1)
+            TateguZahyouX2.Add(dblX + dblPanelWide)
+            TateguZahyouY2.Add(dblY2)
+            dblX = dblX + dblPanelWide + dblSukima
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' One sash of a sliding window: the glass outline inside the frame (not for "O") and the
+    ''' sliding mark, its barb at the right end for "S" and at the left end for "N".
+    ''' </summary>
+    Private Sub Calc_SyouziPoint(ByVal dblX1 As Double, ByVal dblY1 As Double, ByVal dblX2 As Double, ByVal dblY2 As Double, ByVal strSN As String, ByVal strType_2 As String, ByVal strType As String)
+        Dim dblShita As Double
+        Dim dblCenterX As Double
+        Dim dblMarkY As Double
+
+        dblShita = dblLu_WakuMitsuke
+        If CheckBox5.Checked = True Then
+            dblShita = Val(TextBox12.Text)
+        End If
+
+        If strType_2 <> "O" Then
+            strWriteBuff.Append(Write_Line_Data(dblX1 + dblLR_WakuMitsuke, dblY1 + dblShita, dblX1 + dblLR_WakuMitsuke, dblY2 - dblUp_WakuMitsuke))
+            strWriteBuff.Append(Write_Line_Data(dblX1 + dblLR_WakuMitsuke, dblY2 - dblUp_WakuMitsuke, dblX2 - dblLR_WakuMitsuke, dblY2 - dblUp_WakuMitsuke))
+            strWriteBuff.Append(Write_Line_Data(dblX2 - dblLR_WakuMitsuke, dblY2 - dblUp_WakuMitsuke, dblX2 - dblLR_WakuMitsuke, dblY1 + dblShita))
+            strWriteBuff.Append(Write_Line_Data(dblX2 - dblLR_WakuMitsuke, dblY1 + dblShita, dblX1 + dblLR_WakuMitsuke, dblY1 + dblShita))
+        End If
+
+        '引違いの記号　400の線と200の矢（20度）
+        dblCenterX = (dblX1 + dblX2) / 2
+        dblMarkY = dblY1 + (dblY2 - dblY1) / 2 * 0.8
+        strWriteBuff.Append(Write_Line_Data(dblCenterX - 200, dblMarkY, dblCenterX + 200, dblMarkY))
+        If strSN = "S" Then
+            strWriteBuff.Append(Write_Line_Data(dblCenterX + 200, dblMarkY, dblCenterX + 200 - 200 * Math.Cos(20 * Math.PI / 180), dblMarkY + 200 * Math.Sin(20 * Math.PI / 180)))
+        Else
+            strWriteBuff.Append(Write_Line_Data(dblCenterX - 200, dblMarkY, dblCenterX - 200 + 200 * Math.Cos(20 * Math.PI / 180), dblMarkY + 200 * Math.Sin(20 * Math.PI / 180)))
+        End If
+    End Sub
+
+    Private Sub MakeTotte(ByVal dblX As Double, ByVal dblY As Double, ByVal strType As String)
+        '取っ手　Yから900上に長さ200、Xから扉側へ50
+        If strType = "L" Then
+            strWriteBuff.Append(Write_Line_Data(dblX - 50, dblY + 900, dblX - 50, dblY + 1100))
+        Else
+            strWriteBuff.Append(Write_Line_Data(dblX + 50, dblY + 900, dblX + 50, dblY + 1100))
+        End If
+    End Sub
+
+    Private Sub MakeCloser(ByVal dblX As Double, ByVal dblY As Double, ByVal strType As String)
+        'ドアクローザー　上端から50下に長さ300、Xから扉側へ
+        If strType = "L" Then
+            strWriteBuff.Append(Write_Line_Data(dblX, dblY - 50, dblX + 300, dblY - 50))
+        Else
+            strWriteBuff.Append(Write_Line_Data(dblX, dblY - 50, dblX - 300, dblY - 50))
+        End If
     End Sub
 
 End Class

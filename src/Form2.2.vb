@@ -5,16 +5,16 @@ Partial Public Class Form2
     ''' Form holding the elevation settings. It validates them and appends line and text commands to
     ''' strWriteBuff for the CAD file.
     ''' </summary>
-    Private FM2 As S_tenkaiClass
+    Private FM2 As New S_tenkaiClass
 
-    Private jwc_Array As jwc_tenp_read
-    Private strWriteBuff As Text.StringBuilder
+    Private jwc_Array As New jwc_tenp_read
+    Private strWriteBuff As New Text.StringBuilder
     ''' <summary>
     ''' ZahyouX and ZahyouY are paired by index. Every Y is the reference point Y, so sorting X
     ''' alone keeps the pairs matched.
     ''' </summary>
-    Private ZahyouX As ArrayList
-    Private ZahyouY As ArrayList
+    Private ZahyouX As New ArrayList
+    Private ZahyouY As New ArrayList
     Private dblXhanare As Double
     ''' <summary>
     ''' Indices into the sorted ZahyouX: intMinValu/intMaxValu are the outermost points and the _2
@@ -30,7 +30,7 @@ Partial Public Class Form2
     ''' Must hold at least 26 entries before Data_Check runs, because Data_Check writes indices 0 to
     ''' 25. intErrorNo indexes into this array.
     ''' </summary>
-    Private strErrorStr() As String
+    Private strErrorStr(25) As String
     Private intErrorNo As Integer
 
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
@@ -443,7 +443,7 @@ Partial Public Class Form2
         ' Starts at 1, so column 0 of strHp is never read. Row 1 supplies X and row 2 supplies Y.
         For intLoopCounter As Integer = 1 To UBound(jwc_Array.JwcTempData.SudtHeader.strHp, 2)
 
-            dblXw = GetPerpendicular.a(x1, y1, x2, y2, jwc_Array.JwcTempData.SudtHeader.strHp(1, intLoopCounter), jwc_Array.JwcTempData.SudtHeader.strHp(2, intLoopCounter))
+            dblXw = GetPerpendicular.GetPerpendicular(x1, y1, x2, y2, jwc_Array.JwcTempData.SudtHeader.strHp(1, intLoopCounter), jwc_Array.JwcTempData.SudtHeader.strHp(2, intLoopCounter))
 
             ' Each X is offset from the reference point, while Y stays at the reference Y for all
             ' points.
@@ -718,5 +718,25 @@ Partial Public Class Form2
         strWriteBuff.Append(My.Forms.Form1.Write_Line_Data(x1, y1, x2, y1))
 
     End Sub
+
+    ''' <summary>
+    ''' 文字列の図面上の幅：全角は文字幅、半角はその半分、文字の間ごとに間隔を足す
+    ''' </summary>
+    Private Function Moji_Wide(ByVal strMoji As String, ByVal dblMojiWide As Double, ByVal dblKankaku As Double) As Double
+        Dim dblWide As Double = 0
+
+        For Each chrMoji As Char In strMoji
+            If AscW(chrMoji) < &H100 Or (AscW(chrMoji) >= &HFF61 And AscW(chrMoji) <= &HFF9F) Then
+                dblWide = dblWide + dblMojiWide / 2     '半角
+            Else
+                dblWide = dblWide + dblMojiWide         '全角
+            End If
+        Next
+        If Len(strMoji) > 1 Then
+            dblWide = dblWide + dblKankaku * (Len(strMoji) - 1)
+        End If
+
+        Return dblWide
+    End Function
 
 End Class

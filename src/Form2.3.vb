@@ -3,7 +3,7 @@ Imports System.Text
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 
-    Private Buraket_Coordinates As System.Collections.ArrayList  ' ﾌﾞﾗｹｯﾄｽﾙｰに収納しているデータ
+    Private Buraket_Coordinates As New System.Collections.ArrayList  ' ﾌﾞﾗｹｯﾄｽﾙｰに収納しているデータ
 
     Dim dblBraketHanare1 As Double
     Dim dblBraketHanare2 As Double
@@ -62,7 +62,6 @@ Partial Public Class Form2
     Private Sub GetFileName()   ' 20090621
         Dim lngCnt As Long
         Dim strFiles() As String
-        Dim strSplitNames() As String
 
         Try
             ' ﾌｧｲﾙ一覧を配列に取得する
@@ -82,8 +81,7 @@ Partial Public Class Form2
         For lngCnt = 0 To strFiles.Length - 1
             ' Keeps only the file name, so an item found in a subfolder is later loaded from the
             ' wall_item root. For example, "...\wall_item\sub\Abc.txt" becomes "ABC".
-            strSplitNames = Split(strFiles(lngCnt), "\")
-            strFiles(lngCnt) = strSplitNames(UBound(strSplitNames))
+            strFiles(lngCnt) = System.IO.Path.GetFileName(strFiles(lngCnt))
             ' Upper-casing first lets the ".TXT" removal work for any case of extension.
             strFiles(lngCnt) = Replace(StrConv(strFiles(lngCnt), vbUpperCase), ".TXT", "")
         Next

@@ -63,7 +63,7 @@ Partial Public Class Form2
         Me.Close()
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         FM2.Init()
 
@@ -72,6 +72,7 @@ Partial Public Class Form2
             MsgBox("正常に【 jwc_temp.txt 】が読込出来ません。" & vbCrLf & vbCrLf & "このまま続けることができません。", MsgBoxStyle.Critical, Me.Text)
             Me.Close()
             Application.Exit()
+            Exit Sub
         End If
         FM2.Get_Color()
 
@@ -108,6 +109,7 @@ Partial Public Class Form2
             Case Else
                 MsgBox("パラメータの値が異常ですので終了します。", MsgBoxStyle.Critical, Me.Text)
                 Me.Close()
+                Exit Sub
         End Select
 
         Me.Text = FM2.strAplicationName  'タイトルバーにアプリケーション名を表示
