@@ -19,9 +19,11 @@ Public Class S_tenkaiClass
     Public dblReferenceLineY2 As Double
 
     Public Sub Init()
-        strFoldName = My.Application.Info.DirectoryPath & "\"
-        strFileName = My.Application.Info.AssemblyName
-        strAplicationName = My.Application.Info.ProductName
+        Dim objInfo As New ApplicationServices.AssemblyInfo(System.Reflection.Assembly.GetExecutingAssembly())
+
+        strFoldName = objInfo.DirectoryPath & "\"
+        strFileName = objInfo.AssemblyName
+        strAplicationName = objInfo.ProductName
         blnCheck = False
         Get_S_tenkaiPointData()
     End Sub

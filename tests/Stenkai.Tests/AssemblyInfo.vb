@@ -1,0 +1,2 @@
+' The job tests drive one program window at a time on the display.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
