@@ -9,6 +9,7 @@ Public Class Harness
     Public ReadOnly Folder As String
     Private objProcess As Process
     Private lstBefore As New List(Of String)
+    Private sbOutput As New Text.StringBuilder
 
     Public Shared ReadOnly Property BinFolder As String
         Get
@@ -58,6 +59,8 @@ Public Class Harness
         info.RedirectStandardError = True
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         objProcess = Process.Start(info)
+        AddHandler objProcess.OutputDataReceived, Sub(sender, e) sbOutput.AppendLine(e.Data)
+        AddHandler objProcess.ErrorDataReceived, Sub(sender, e) sbOutput.AppendLine(e.Data)
         objProcess.BeginOutputReadLine()
         objProcess.BeginErrorReadLine()
         Return Me
@@ -81,6 +84,12 @@ Public Class Harness
         Thread.Sleep(500)
     End Sub
 
+    ' Types keys into the control that has the focus, such as an open combo list.
+    Public Sub Keys(ByVal strKeys As String)
+        Xdotool("key " & strKeys)
+        Thread.Sleep(500)
+    End Sub
+
     Public Function WaitWindows(ByVal intCount As Integer) As List(Of String)
         Dim lstWindows As List(Of String) = Windows()
         Dim dtmEnd As Date = Now.AddSeconds(30)
@@ -88,18 +97,28 @@ Public Class Harness
             Thread.Sleep(200)
             lstWindows = Windows()
         Loop
-        Assert.True(lstWindows.Count >= intCount, "the program showed " & lstWindows.Count & " of " & intCount & " windows")
+        Assert.True(lstWindows.Count >= intCount, "the program showed " & lstWindows.Count & " of " & intCount & " windows" & vbLf & sbOutput.ToString())
         Thread.Sleep(800)
         Return lstWindows
+    End Function
+
+    ' The width of the program's first window.
+    Public Function WindowWidth() As Integer
+        Dim strGeometry As String = Xdotool("getwindowgeometry --shell " & WaitWindows(1)(0))
+        Return CInt(strGeometry.Split(New Char() {ControlChars.Lf})(3).Substring(6))
     End Function
 
     ' Clicks the control captioned strCaption (the intIndex-th of that caption), or the point
     ' intDx to the right of it: the box beside a label.
     Public Sub Click(ByVal strCaption As String, Optional ByVal intDx As Integer = 5, Optional ByVal intIndex As Integer = 0)
         WaitWindows(1)
-        Dim strIds() As String = Xdotool("search --onlyvisible --name ^" & strCaption & "$").Split(New Char() {ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
-        Array.Sort(strIds, Function(a, b) CLng(a).CompareTo(CLng(b)))
-        Xdotool("mousemove --sync --window " & strIds(intIndex) & " " & intDx & " 8 click 1")
+        ' xdotool's search reads the names Mono garbles; its getwindowname reads them right.
+        Dim lstIds As New List(Of Long)
+        For Each strId As String In Xdotool("search --onlyvisible --name .+").Split(New Char() {ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+            If Xdotool("getwindowname " & strId).TrimEnd() = strCaption Then lstIds.Add(CLng(strId))
+        Next
+        lstIds.Sort()
+        Xdotool("mousemove --sync --window " & lstIds(intIndex) & " " & intDx & " 8 click 1")
         Thread.Sleep(500)
     End Sub
 
