@@ -43,24 +43,20 @@ Public Class Form1Tests
 
     ' strSteps: a caption to click, "N:keys" to click the main part's 枚数 box and type.
     Private Function Run(ByVal strJwcTemp As String, ByVal strSettings() As String, ByVal ParamArray strSteps() As String) As String
-        Using h As New Harness(strJwcTemp)
-            h.WriteLines("Stenkai_tategu.dat", strSettings)
-            h.Start("1")
-            For Each strStep As String In strSteps
-                Select Case True
-                    Case strStep.StartsWith("N:")
-                        h.Click("枚数", 110, 1)
-                        h.Keys(strStep.Substring(2))
-                    Case strStep = "開き", strStep = "FIX", strStep = "4枚引違い"
-                        h.Click(strStep, 5, 1)   ' the main part's, not the transom's
-                    Case Else
-                        h.Click(strStep)
-                End Select
-            Next
-            h.Press("Return")
-            Assert.True(h.HasExited(), "the form stayed open")
-            Return h.ReadFile("temp.txt")
-        End Using
+        Return Harness.Draw("1", strJwcTemp, "Stenkai_tategu.dat", strSettings,
+            Sub(h)
+                For Each strStep As String In strSteps
+                    Select Case True
+                        Case strStep.StartsWith("N:")
+                            h.Click("枚数", 110, 1)
+                            h.Keys(strStep.Substring(2))
+                        Case strStep = "開き", strStep = "FIX", strStep = "4枚引違い"
+                            h.Click(strStep, 5, 1)   ' the main part's, not the transom's
+                        Case Else
+                            h.Click(strStep)
+                    End Select
+                Next
+            End Sub)
     End Function
 
     <Fact>

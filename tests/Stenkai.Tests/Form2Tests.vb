@@ -38,16 +38,12 @@ Public Class Form2Tests
     End Function
 
     Private Function Run(ByVal strMode As String, ByVal strJwcTemp As String, ByVal strSettings() As String, ByVal ParamArray strClicks() As String) As String
-        Using h As New Harness(strJwcTemp)
-            h.WriteLines("Stenkai.dat", strSettings)
-            h.Start(strMode)
-            For Each strCaption As String In strClicks
-                h.Click(strCaption)
-            Next
-            h.Press("Return")
-            Assert.True(h.HasExited(), "the form stayed open")
-            Return h.ReadFile("temp.txt")
-        End Using
+        Return Harness.Draw(strMode, strJwcTemp, "Stenkai.dat", strSettings,
+            Sub(h)
+                For Each strCaption As String In strClicks
+                    h.Click(strCaption)
+                Next
+            End Sub)
     End Function
 
     <Fact>
@@ -77,16 +73,12 @@ Public Class Form2Tests
 
     ' Picks the item kind from the list (Load_Setting does not restore it).
     Private Function RunItem(ByVal strDown As String) As String
-        Using h As New Harness(ThreePoints)
-            h.WriteLines("Stenkai.dat", Settings("TextBox10=1200", "ComboBox3=1"))
-            h.Start("5")
-            h.Click("アイテムの種類", 150)
-            ' Under Mono the Return that closes the list also reaches 作図.
-            h.Keys(strDown & " Return")
-            If Not h.HasExited(3) Then h.Press("Return")
-            Assert.True(h.HasExited(), "the form stayed open")
-            Return h.ReadFile("temp.txt")
-        End Using
+        ' Under Mono the Return that closes the list also reaches 作図.
+        Return Harness.Draw("5", ThreePoints, "Stenkai.dat", Settings("TextBox10=1200", "ComboBox3=1"),
+            Sub(h)
+                h.Click("アイテムの種類", 150)
+                h.Keys(strDown & " Return")
+            End Sub)
     End Function
 
     <Fact>

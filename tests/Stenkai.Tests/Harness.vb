@@ -50,6 +50,19 @@ Public Class Harness
         Return File.ReadAllText(strPath).Replace(vbCrLf, vbLf)
     End Function
 
+    ' One job as Jw_cad runs it: the settings file written, the mode started, actSteps worked on
+    ' the form, Enter pressed (unless a step already ended the program); temp.txt returned.
+    Public Shared Function Draw(ByVal strMode As String, ByVal strJwcTemp As String, ByVal strSettingsFile As String, ByVal strSettings() As String, ByVal actSteps As Action(Of Harness)) As String
+        Using h As New Harness(strJwcTemp)
+            h.WriteLines(strSettingsFile, strSettings)
+            h.Start(strMode)
+            actSteps(h)
+            If Not h.HasExited(1) Then h.Press("Return")
+            Assert.True(h.HasExited(), "the form stayed open")
+            Return h.ReadFile("temp.txt")
+        End Using
+    End Function
+
     Public Function Start(ByVal strMode As String) As Harness
         lstBefore = Windows()
         Dim info As New ProcessStartInfo("mono", "Stenkai.exe " & strMode)
