@@ -109,6 +109,7 @@ Partial Public Class Form2
             Case Else
                 MsgBox("パラメータの値が異常ですので終了します。", MsgBoxStyle.Critical, Me.Text)
                 Me.Close()
+                Application.Exit()
                 Exit Sub
         End Select
 

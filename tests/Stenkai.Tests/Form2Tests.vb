@@ -59,8 +59,16 @@ Public Class Form2Tests
     End Sub
 
     <Fact>
-    Public Sub Mode3_DrawsTheBaseboardOverTheFirstSpan()
-        Assert.Equal(Lines("lc4", "1000 100 2000 100"), Run("3", ThreePoints, Settings("TextBox17=100", "ComboBox7=3")))
+    Public Sub Mode3_DrawsTheBaseboardOverTheFirstSpanWithTheShippedSettings()
+        ' The shipped Stenkai.dat as it is; 巾木H typed, 巾木色 picked from its list.
+        Dim strOut As String = Harness.Draw("3", ThreePoints, Nothing, Nothing,
+            Sub(h)
+                h.Click("巾木H", 150)
+                h.Keys("1 2 0")
+                h.Click("巾木色", 150)
+                h.Keys("Down Down Return")
+            End Sub)
+        Assert.Equal(Lines("lc2", "1000 120 2000 120"), strOut)
     End Sub
 
     <Fact>
@@ -120,7 +128,12 @@ Public Class Form2Tests
             h.Start("9")
             ' The message comes before the form: a window far narrower than Form2.
             Assert.True(h.WindowWidth() < 600)
-            h.Press("Return")
+            ' Its message, then under Mono the 階高 check of the closing form.
+            For intPress As Integer = 1 To 2
+                If h.HasExited(1) Then Exit For
+                h.Press("Return")
+            Next
+            Assert.True(h.HasExited(10))
             Assert.Null(h.ReadFile("temp.txt"))
         End Using
     End Sub

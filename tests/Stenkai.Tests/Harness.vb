@@ -50,11 +50,12 @@ Public Class Harness
         Return File.ReadAllText(strPath).Replace(vbCrLf, vbLf)
     End Function
 
-    ' One job as Jw_cad runs it: the settings file written, the mode started, actSteps worked on
-    ' the form, Enter pressed (unless a step already ended the program); temp.txt returned.
+    ' One job as Jw_cad runs it: the settings file written (none: the shipped one), the mode
+    ' started, actSteps worked on the form, Enter pressed (unless a step already ended the
+    ' program); temp.txt returned.
     Public Shared Function Draw(ByVal strMode As String, ByVal strJwcTemp As String, ByVal strSettingsFile As String, ByVal strSettings() As String, ByVal actSteps As Action(Of Harness)) As String
         Using h As New Harness(strJwcTemp)
-            h.WriteLines(strSettingsFile, strSettings)
+            If strSettingsFile IsNot Nothing Then h.WriteLines(strSettingsFile, strSettings)
             h.Start(strMode)
             actSteps(h)
             If Not h.HasExited(1) Then h.Press("Return")
