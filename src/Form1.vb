@@ -428,6 +428,7 @@ Partial Public Class Form1
                 Me.Close()
             End If
             TextBox8.Text = dbl_Mdo_H
+            TextBox20.Text = dbl_Mdo_H
         End If
 
     End Sub

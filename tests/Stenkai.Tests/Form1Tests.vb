@@ -125,6 +125,36 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ShippedSettings_DrawEachDrawingAsHighAsItsOwnWindowHeight()
+        ' The shipped Stenkai_tategu.dat as it is (no frames, no colour), then what the first run
+        ' saved, with a drawing of another height: AW-2, FL+0 and 2000.
+        Using h As New Harness(Fitting)
+            h.Start("1")
+            h.Press("Return")
+            Assert.True(h.HasExited())
+            Assert.Equal(Lines("lc0", "lt1") & Outline(1200, 900, 3000, 2700) & Mark(2100, 1620, True), h.ReadFile("temp.txt"))
+            h.WriteFile("jwc_temp.txt", Form2Tests.Header & "hp1 1200 0" & vbCrLf & "hp2 3000 0" & vbCrLf &
+                "ch 0 0 10 0 ""AW-2" & vbCrLf & "ch 0 0 10 0 ""FL+0" & vbCrLf & "ch 0 0 10 0 ""2000" & vbCrLf)
+            h.Start("1")
+            h.Press("Return")
+            Assert.True(h.HasExited())
+            Assert.Equal(Lines("lc0", "lt1") & Outline(1200, 0, 3000, 2000) & Mark(2100, 800, True), h.ReadFile("temp.txt"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Prompts_GiveTheSillAndWindowHeightOfADrawingWithoutTheirTexts()
+        Dim strJwcTemp As String = Form2Tests.Header & "hp1 1200 0" & vbCrLf & "hp2 3000 0" & vbCrLf & "ch 0 0 10 0 ""AW-5" & vbCrLf
+        ' 腰高 750 and 窓高 1900 typed into the two prompts, with the shipped settings.
+        Assert.Equal(Lines("lc0", "lt1") & Outline(1200, 750, 3000, 2650) & Mark(2100, 1510, True),
+            Harness.Draw("1", strJwcTemp, Nothing, Nothing,
+                Sub(h)
+                    h.Press("7 5 0 Return")
+                    h.Press("1 9 0 0 Return")
+                End Sub))
+    End Sub
+
+    <Fact>
     Public Sub InvalidText_ClosesTheFormWithItsMessageAndDrawsNothing()
         Using h As New Harness(Fitting & "ch 0 0 10 0 ""XYZ" & vbCrLf)
             h.WriteLines("Stenkai_tategu.dat", Settings())
