@@ -160,8 +160,7 @@ Public Class Form1Tests
             h.WriteLines("Stenkai_tategu.dat", Settings())
             h.Start("1")
             Assert.True(h.WindowWidth() < 600)
-            h.Press("Return")
-            Assert.True(h.HasExited(10))
+            h.AnswerUntilEnded(1)
             Assert.Null(h.ReadFile("temp.txt"))
         End Using
     End Sub

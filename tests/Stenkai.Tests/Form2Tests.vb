@@ -129,11 +129,7 @@ Public Class Form2Tests
             ' The message comes before the form: a window far narrower than Form2.
             Assert.True(h.WindowWidth() < 600)
             ' Its message, then under Mono the 階高 check of the closing form.
-            For intPress As Integer = 1 To 2
-                If h.HasExited(1) Then Exit For
-                h.Press("Return")
-            Next
-            Assert.True(h.HasExited(10))
+            h.AnswerUntilEnded(2)
             Assert.Null(h.ReadFile("temp.txt"))
         End Using
     End Sub
@@ -145,11 +141,7 @@ Public Class Form2Tests
             h.Start("2")
             Assert.True(h.WindowWidth() < 600)
             ' The reader's own message, then the form's; under Mono also the 階高 check.
-            For intPress As Integer = 1 To 3
-                If h.HasExited(1) Then Exit For
-                h.Press("Return")
-            Next
-            Assert.True(h.HasExited(10))
+            h.AnswerUntilEnded(3)
             Assert.Null(h.ReadFile("temp.txt"))
         End Using
     End Sub

@@ -136,6 +136,15 @@ Public Class Harness
         Thread.Sleep(500)
     End Sub
 
+    ' Answers at most intMessages message boxes with Enter, until the program has ended.
+    Public Sub AnswerUntilEnded(ByVal intMessages As Integer)
+        For intPress As Integer = 1 To intMessages
+            If HasExited(1) Then Exit For
+            Press("Return")
+        Next
+        Assert.True(HasExited(10), "the program did not end")
+    End Sub
+
     Public Function HasExited(Optional ByVal intSeconds As Integer = 30) As Boolean
         Return objProcess.WaitForExit(intSeconds * 1000)
     End Function
