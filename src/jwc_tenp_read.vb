@@ -193,8 +193,8 @@ Public Class jwc_tenp_read
         Dim intKyokusen As Integer
     End Structure
     ''' <summary>
-    ''' Result of the last Jwc_Temp_Get call. Each call resets the record arrays, the hp table and
-    ''' the name tables.
+    ''' Result of the last Jwc_Temp_Get call. Each call starts from an empty result, so no header
+    ''' value of an earlier file carries over.
     ''' </summary>
     Public JwcTempData As jwc_tenp_read.JwcData
 
@@ -207,6 +207,7 @@ Public Class jwc_tenp_read
         Dim flgMoji_Header As Boolean
         Dim flgPen As Boolean
         Dim intStatus As Boolean
+        JwcTempData = New JwcData
         JwcTempData.SudtHeader.Initialize()
         JwcTempData.Initialize_Array()
 
@@ -240,7 +241,7 @@ Public Class jwc_tenp_read
                                 ' Each shape read after the nth "pl" line stores n in intKyokusen.
                                 JwcTempData.SudtHeader.intKyokusenNo = JwcTempData.SudtHeader.intKyokusenNo + 1
                             Case "z1", "z2", "z3", "z4", "z5"
-                                JwcTempData.SudtHeader.strZukeiType = strData.Substring(0, 2)
+                                JwcTempData.SudtHeader.strZukeiType = strData.Substring(1, 1)
                         End Select
                     ' 3-character settings: a 2-character key and a 1-character value.
                     Case 3
@@ -295,8 +296,8 @@ Public Class jwc_tenp_read
                                 flgMoji_Header = True
                         End Select
                     ' Lines of 4 or more characters are tested against three switches in turn. A
-                    ' line can act in more than one of them.
-                    Case Else
+                    ' line can act in more than one of them. An empty line is skipped.
+                    Case Is > 3
                         strDataType = strData.Substring(0, 3)
                         Select Case strDataType
                             ' Mid keeps everything from the digit on. For example, "cn0 2.5 3 0.5
@@ -415,9 +416,9 @@ Public Class jwc_tenp_read
         '// D: buf label, ҡ佪λ жڤ
         ' : split
         Dim tem() As String
-        ' Split with no delimiter splits on single spaces. tem(0) is the record key, for example
-        ' "ch".
-        tem = Split(LTrim(strBuff))
+        ' Splits on single spaces into at most six tokens, so the text in tem(5) keeps its own
+        ' spaces. tem(0) is the record key, for example "ch".
+        tem = Split(LTrim(strBuff), " ", 6)
         If JwcTempData.SudtHeader.strGlay = "" Then
             ' Val("&h" & digit) reads the layer as hex. An empty default gives 0.
             JwcTempData.SudtMoji(UBound(JwcTempData.SudtMoji)).shtGLayer = CShort(Val("&h" & JwcTempData.SudtHeader.strDefGlay))
@@ -457,6 +458,8 @@ Public Class jwc_tenp_read
                 ' p1(0) is the leading digit and is skipped. p1(1) to p1(4) are width, height,
                 ' spacing and colour.
                 p1 = Split(JwcTempData.SudtMoji(UBound(JwcTempData.SudtMoji)).strType, " ")
+                ' A bare "0", or no type set at all, carries no sizes: the missing ones read as 0.
+                ReDim Preserve p1(4)
                 JwcTempData.SudtMoji(UBound(JwcTempData.SudtMoji)).dblWide = Val(p1(1))
                 JwcTempData.SudtMoji(UBound(JwcTempData.SudtMoji)).dblHight = Val(p1(2))
                 JwcTempData.SudtMoji(UBound(JwcTempData.SudtMoji)).dblKankaku = Val(p1(3))

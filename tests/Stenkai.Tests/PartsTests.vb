@@ -52,6 +52,19 @@ Public Class PartsTests
                 Assert.Equal(2, .SudtMoji(1).dblWide)
                 Assert.Equal(4, .SudtMoji(1).shtColor)
             End With
+
+            ' A second file on the same reader: nothing carries over from the first; an empty
+            ' line, a shape type before its records, a text of two words before any text type.
+            File.WriteAllText(strPath, String.Join(vbCrLf, New String() {"lc3", "", "z2", " 1 2 3 4", "ch 5 6 7 0 ""A B"}) & vbCrLf)
+            Assert.True(jwc.Jwc_Temp_Get(strPath))
+            With jwc.JwcTempData
+                Assert.Equal(3, .SudtSen(1).shtPenColor)
+                Assert.Equal(0, .SudtSen(1).shtLayer)
+                Assert.Equal(2, .SudtSen(1).intZukeiZokusei)
+                Assert.Equal(2, .SudtMoji(1).intZukeiZokusei)
+                Assert.Equal("A B", .SudtMoji(1).strString)
+                Assert.Equal(0, .SudtMoji(1).dblWide)
+            End With
         Finally
             File.Delete(strPath)
         End Try
