@@ -156,7 +156,7 @@ Partial Public Class Form1
                         strWriteBuff.Append(Write_Line_Data(arlX(2), dblY1, arlX(2), dblY2))  '左側引き手のライン ２に統一
                         sbWrite2.Append("lt1" & vbCrLf) '実線
                         '影片
-                        strWriteBuff.Append(Write_Line_Data(arlX(2), dblY1, arlX(2), dblY2))  '左側引き手のライン ２に統一
+                        sbWrite2.Append(Write_Line_Data(arlX(2), dblY1, arlX(2), dblY2))  '左側引き手のライン ２に統一
                         sbWrite2.Append(Write_Line_Data(arlX(4), arlY(4), arlX(5), arlY(5)))
                         sbWrite2.Append(Write_Line_Data(arlX(5), arlY(5), arlX(6), arlY(6)))
                         sbWrite2.Append(Write_Line_Data(arlX(6), arlY(6), arlX(7), arlY(7)))
@@ -174,6 +174,7 @@ Partial Public Class Form1
                             Else
                                 strWriteBuff.Append(Write_Line_Data(dblGakubuchiLx, arlY(0), dblX2, arlY(0)))
                             End If
+                            strWriteBuff.Append("lc" & strTateguColor & vbCrLf)   '(建具の色)
                         Else
                             strWriteBuff.Append("lt2" & vbCrLf)
                             strWriteBuff.Append(Write_Line_Data(arlX(0), arlY(0), arlX(3), arlY(3)))
@@ -216,11 +217,12 @@ Partial Public Class Form1
                             End If
                             strWriteBuff.Append("lt2" & vbCrLf)
                             strWriteBuff.Append(Write_Line_Data(arlX(4), arlY(0), dblX2, arlY(0)))
+                            strWriteBuff.Append("lc" & strTateguColor & vbCrLf)   '(建具の色)
                         Else
                             strWriteBuff.Append("lt1" & vbCrLf)
                             strWriteBuff.Append(Write_Line_Data(arlX(0), arlY(0), arlX(3), arlY(3)))
                             strWriteBuff.Append("lt2" & vbCrLf)
-                            sbWrite2.Append(Write_Line_Data(arlX(4), arlY(4), arlX(7), arlY(7)))
+                            strWriteBuff.Append(Write_Line_Data(arlX(4), arlY(4), arlX(7), arlY(7)))
                         End If
 
                         If CheckBox3.Checked = True Then MakeTotte(dblX1, dblY1, "R")
@@ -242,6 +244,7 @@ Partial Public Class Form1
                             strWriteBuff.Append("lc" & strKickColor & vbCrLf)
                             strWriteBuff.Append(Write_Line_Data(dblX1, arlY(0), arlX(3), arlY(0)))
                             strWriteBuff.Append(Write_Line_Data(arlX(3), arlY(0), dblX2, arlY(0)))
+                            strWriteBuff.Append("lc" & strTateguColor & vbCrLf)   '(建具の色)
                         Else
                             '影片
                             sbWrite2.Append(Write_Line_Data(arlX(0), arlY(0), arlX(3), arlY(3)))
@@ -264,6 +267,7 @@ Partial Public Class Form1
                             strWriteBuff.Append(Write_Line_Data(dblX1, arlY(0), arlX(4), arlY(0)))
                             sbWrite2.Append(Write_Line_Data(dblX1, arlY(0), arlX(4), arlY(0)))
                             strWriteBuff.Append(Write_Line_Data(arlX(4), arlY(0), dblX2, arlY(0)))
+                            strWriteBuff.Append("lc" & strTateguColor & vbCrLf)   '(建具の色)
                         Else
                             sbWrite2.Append(Write_Line_Data(arlX(0), arlY(0), arlX(3), arlY(3)))
                             sbWrite2.Append(Write_Line_Data(arlX(4), arlY(4), arlX(7), arlY(7)))
@@ -290,6 +294,7 @@ Partial Public Class Form1
                             ' arlX(4) - LR equals arlX(3), so this kick line runs from the stile's
                             ' left edge to dblX2.
                             strWriteBuff.Append(Write_Line_Data(arlX(4) - dblLR_WakuMitsuke, arlY(4), dblX2, arlY(7)))
+                            strWriteBuff.Append("lc" & strTateguColor & vbCrLf)   '(建具の色)
                         Else
                             sbWrite2.Append(Write_Line_Data(arlX(4), arlY(4), arlX(7), arlY(7)))
                         End If
@@ -310,6 +315,7 @@ Partial Public Class Form1
                             ' This runs from dblX1 to arlX(4), so the kick line covers the stile
                             ' on this side.
                             strWriteBuff.Append(Write_Line_Data(dblX1, arlY(0), arlX(4), arlY(3)))
+                            strWriteBuff.Append("lc" & strTateguColor & vbCrLf)   '(建具の色)
                         Else
                             sbWrite2.Append(Write_Line_Data(arlX(0), arlY(0), arlX(3), arlY(3)))
                         End If
@@ -361,8 +367,8 @@ Partial Public Class Form1
 
                     End If
 
-                    ' Only this branch writes the panel colour back after the kick colour has been
-                    ' set.
+                    ' As in the other branches, the panel colour is written back after the kick
+                    ' colour.
                     strWriteBuff.Append("lc" & strTateguColor & vbCrLf)   '(建具の色)
                     sbWrite2.Append(Write_Line_Data(arlX(5), arlY(5), arlX(6), arlY(6)))
                     sbWrite2.Append(Write_Line_Data(arlX(6), arlY(6), arlX(7), arlY(7)))

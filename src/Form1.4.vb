@@ -203,6 +203,8 @@ Partial Public Class Form1
                         strWriteBuff.Append(Write_Line_Data(objWaku_X.Item(6), objWaku_Y.Item(6), objWaku_X.Item(7), objWaku_Y.Item(7)))
 
                         If CheckBox5.Checked = False Then
+                            strWriteBuff.Append("lc" & strKickColor & vbCrLf)
+                            strWriteBuff.Append("lt1" & vbCrLf)
                             strWriteBuff.Append(Write_Line_Data(objWaku_X.Item(0), objWaku_Y.Item(0), objWaku_X.Item(3), objWaku_Y.Item(3)))
                             strWriteBuff.Append(Write_Line_Data(objWaku_X.Item(4), objWaku_Y.Item(4), objWaku_X.Item(7), objWaku_Y.Item(7)))
                         End If

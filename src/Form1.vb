@@ -365,11 +365,10 @@ Partial Public Class Form1
                     intRevStingPosition = InStrRev(StrConv(jwc.JwcTempData.SudtMoji(i).strString, VbStrConv.Uppercase), "L")
 
                     ' Takes the text after the last "L" and drops "±", so "FL+900" gives 900 and
-                    ' "GL±0" gives 0. Double.Parse throws if anything else is left.
+                    ' "GL±0" gives 0. If anything else is left, the sill height is asked for below.
                     strKoshiBuff = Mid(jwc.JwcTempData.SudtMoji(i).strString, intRevStingPosition + 1)
                     strKoshiBuff = Replace(strKoshiBuff, "±", "")
-                    dbl_Koshi_H = Double.Parse(strKoshiBuff)
-                    blnKoshi_Success = True
+                    blnKoshi_Success = Double.TryParse(strKoshiBuff, dbl_Koshi_H)
                     TextBox19.Text = dbl_Koshi_H
                     blnSQ = True
                 End If

@@ -78,13 +78,19 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub SlidingDoor_DrawsTheLeftHandDoorWithItsHandle()
+    Public Sub SlidingDoor_DrawsEitherHandWithItsHandles()
         Assert.Equal(Lines("lc1", "lt1", "lt1", "1900 1620 2300 1620",
             "1900 1620 " & (1900 + 200 * Math.Cos(20 * Math.PI / 180)) & " " & (1620 + 200 * Math.Sin(20 * Math.PI / 180)),
             "2115 900 2115 2700", "2950 1800 2950 2000", "lc1",
             "1230 950 1230 2660", "1230 2660 2085 2660", "2085 2660 2085 950", "1230 950 2085 950",
             "2115 950 2970 950", "2115 2660 2970 2660", "2970 2660 2970 950"),
             Run(Fitting, Settings("CheckBox3=True"), "引戸"))
+        ' Right-handed with handle images and handles allocated (把手を割り付ける), an SD code, no
+        ' kick: the bottom of the right opening stands in the drawing.
+        Dim strJwcTemp As String = Fitting.Replace("AW-1", "SD-1")
+        Assert.Equal(Lines("lc1", "lt1", "lt1") & Mark(2100, 1620, True) &
+            Lines("2115 900 2115 2700", "lt1", "1230 900 2085 900", "lt2", "2115 900 2970 900"),
+            Run(strJwcTemp, Settings("RadioButton16=False", "RadioButton17=True"), "引戸", "引手画像も入れる", "把手を割り付ける"))
     End Sub
 
     <Fact>
@@ -92,7 +98,7 @@ Public Class Form1Tests
         Assert.Equal(Lines("lc1", "lt1",
             "1230 950 1230 2660", "1230 2660 2070 2660", "2070 2660 2070 950",
             "2130 950 2130 2660", "2130 2660 2970 2660", "2970 2660 2970 950",
-            "1230 950 2070 950", "2130 950 2970 950",
+            "lc0", "lt1", "1230 950 2070 950", "2130 950 2970 950",
             "lc1", "lt5",
             "2100 2700 1200 1800", "2100 900 1200 1800", "2100 2700 3000 1800", "2100 900 3000 1800",
             "1200 2650 1500 2650", "3000 2650 2700 2650", "2050 1800 2050 2000", "2150 1800 2150 2000",
@@ -152,6 +158,9 @@ Public Class Form1Tests
                     h.Press("7 5 0 Return")
                     h.Press("1 9 0 0 Return")
                 End Sub))
+        ' A bare "FL" gives no sill height: it is asked for, the window height read.
+        Assert.Equal(Lines("lc0", "lt1") & Outline(1200, 750, 3000, 2550) & Mark(2100, 1470, True),
+            Harness.Draw("1", Fitting.Replace("FL+900", "FL"), Nothing, Nothing, Sub(h) h.Press("7 5 0 Return")))
     End Sub
 
     <Fact>
