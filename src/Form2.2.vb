@@ -687,8 +687,12 @@ Partial Public Class Form2
             strWriteBuff.Append("ly" & StrConv(Hex(ComboBox16.SelectedIndex), VbStrConv.Lowercase, 0) & vbCrLf)
         End If
         strWriteBuff.Append("lc" & ComboBox7.SelectedIndex + 1 & vbCrLf)
-        ' Uses only points 0 and 1, so the baseboard covers the first span only. At least two
-        ' points are needed, or the ArrayList index fails.
+        ' Uses only points 0 and 1, so the baseboard covers the first span only. With fewer than
+        ' two points nothing is drawn.
+        If ZahyouX.Count < 2 Then
+            MsgBox("指示点が足りませんので処理を終了します。", MsgBoxStyle.Critical, Text)
+            Exit Sub
+        End If
         strWriteBuff.Append(ZahyouX(0) & " " & ZahyouY(0) + Val(TextBox17.Text) & " " & ZahyouX(1) & " " & ZahyouY(1) + Val(TextBox17.Text) & vbCrLf)
 
     End Sub

@@ -29,8 +29,9 @@ Partial Public Class Form2
         strWriteBuff.Append("lc" & ComboBox3.SelectedIndex + 1 & vbCrLf)
         strWriteBuff.Append("lt1" & vbCrLf)
         ' After a successful scan, blnAddItemMode is True. From then on MakeItem reads every item
-        ' type, including the fixed ones, from the wall_item folder.
-        GetFileName()   ' 20090621
+        ' type, including the fixed ones, from the wall_item folder. Form2_Load has scanned
+        ' already, so only a scan that found nothing is tried again.
+        If blnAddItemMode = False Then GetFileName() ' 20090621
 
         ' Indices 0 and 1 are drawn inline. Every other index, including -1, is passed to
         ' MakeItem.
@@ -144,6 +145,7 @@ GetFileName_Exit:
             MsgBox("正常に【 " & strFileName & " 】が読込出来ません。" & vbCrLf & vbCrLf & _
             "このまま続けることができません。", MsgBoxStyle.Critical, Me.Text)
             Me.Close()
+            Exit Sub
         End If
         Element_Data_Set(clsJwcDataRed, dblX, dblY, 0, 0, 0, intMode, 0)
     End Sub
@@ -329,6 +331,7 @@ GetFileName_Exit:
         If clsJwcDataRed.Jwc_Temp_Get(FM2.strFoldName & "braket_h.TXT") = False Then
             MsgBox("正常に【 braket_h.TXT 】が読込出来ません。" & vbCrLf & vbCrLf & "このまま続けることができません。", MsgBoxStyle.Critical, Me.Text)
             Me.Close()
+            Exit Sub
         End If
 
         strWriteBuff.Append("lc" & ComboBox4.SelectedIndex + 1 & vbCrLf)
@@ -363,6 +366,7 @@ GetFileName_Exit:
             MsgBox("正常に【 " & strFileName & " 】が読込出来ません。" & vbCrLf & vbCrLf & _
             "このまま続けることができません。", MsgBoxStyle.Critical, Me.Text)
             Me.Close()
+            Exit Sub
         End If
         Element_Data_Set(clsJwcDataRed, dblX, dblY, 0, 0, 0, 0, intMode)
     End Sub

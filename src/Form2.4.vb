@@ -118,7 +118,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub TextBox16_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox16.TextChanged
-        ' ComboBox9 follows TextBox16 only while CheckBox3 is enabled.
+        ' ComboBox9 follows TextBox16 only while CheckBox3 is enabled; otherwise it stays disabled.
         If Me.CheckBox3.Enabled = True Then
             If Me.TextBox16.Text <> "" Then
                 Me.ComboBox9.Enabled = True
@@ -126,7 +126,7 @@ Partial Public Class Form2
                 Me.ComboBox9.Enabled = False
             End If
         Else
-            Stop
+            Me.ComboBox9.Enabled = False
         End If
     End Sub
 
@@ -162,6 +162,7 @@ Partial Public Class Form2
             ' ComboBox10 stays enabled while either CheckBox9 or CheckBox10 is checked.
             Me.ComboBox10.Enabled = True
             Me.CheckBox13.Checked = False
+            Me.CheckBox15.Checked = False
         ElseIf Me.CheckBox9.Checked = False Then
             Me.ComboBox10.Enabled = False
         End If
@@ -202,9 +203,8 @@ Partial Public Class Form2
         X2 = Int(base_Dist / dblInterval_X)
         X3 = base_Dist Mod dblInterval_X
 
-        ' When the length is an exact multiple of 1000, X1 stays 0, so the second point added
-        ' equals the start.
-        If X3 = 0 Then
+        ' A length of 1000 or less has no point between the ends, so X1 is not needed.
+        If base_Dist <= dblInterval_X Then
             'バレット一個もない
         Else
             ' Worked example: start 0 and end 3500 give X2 = 3 and a remainder of 500, so X1 =

@@ -99,9 +99,10 @@ Partial Public Class Form2
             Case 0, 1, 2
                 ComboBox14.Enabled = False
                 ComboBox14.SelectedIndex = -1
-            ' Indices 3 and 4 leave ComboBox14 unchanged. Every other index, including -1,
-            ' disables and clears it.
+            ' Indices 3 and 4 enable ComboBox14. Every other index, including -1, disables and
+            ' clears it.
             Case 3, 4
+                ComboBox14.Enabled = True
             Case 5, 6, 7, 8
                 ComboBox14.Enabled = False
                 ComboBox14.SelectedIndex = -1

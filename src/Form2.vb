@@ -79,6 +79,8 @@ Partial Public Class Form2
         Dim s() As String
         ' Element 0 is the program path, so s(1) is the mode number passed by the CAD program.
         s = System.Environment.GetCommandLineArgs()
+        ' Without a mode s(1) is Nothing, which the mode switch below refuses.
+        ReDim Preserve s(1)
 
         ' Runs before the mode switch, because modes "4" and "5" format dblXhanare there.
         GetZahyou()                 'DXFの座標を取得・計算する
@@ -146,6 +148,13 @@ Partial Public Class Form2
         ' shown is the one selected by intErrorNo.
         If Data_Check() = False Then
             MsgBox(strErrorStr(intErrorNo), MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
+        End If
+
+        ' Every builder starts from the first point, so without one nothing is drawn.
+        If ZahyouX.Count = 0 Then
+            MsgBox("指示点がありませんので処理を終了します。", MsgBoxStyle.Critical, Me.Text)
+            Me.Close()
             Exit Sub
         End If
 
@@ -313,7 +322,7 @@ Partial Public Class Form2
 
     Private Sub TextBox3_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextBox3.Validating
         If Me.TextBox3.Text <> "" Then
-            If Val(Me.TextBox3.Text) < 100 AndAlso Val(Me.TextBox3.Text) < 0 Then
+            If Val(Me.TextBox3.Text) < 100 OrElse Val(Me.TextBox3.Text) < 0 Then
                 MsgBox("不正な値です。", MsgBoxStyle.Critical, Me.Text)
                 e.Cancel = True
             End If

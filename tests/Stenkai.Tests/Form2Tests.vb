@@ -96,6 +96,19 @@ Public Class Form2Tests
             "910 1200 1090 1200", "1000 1110 1000 1290"), RunItem("Down"))
         ' ｻｰｱｰﾂ: wall_item/saatsu.TXT, a line and a circle about (0, 0) in its own pen.
         Assert.Equal(Lines("lc2", "lt1", "lc1", "lt1", "950 1200 1050 1200", "ci 1000 1200 50"), RunItem("Down Down Down"))
+        ' ｶﾝｷｾﾝ picked after a stopper (the list closed, the keys on the box): アイテム線種 is
+        ' usable again, and its line type 3 draws the item.
+        Assert.Equal(Lines("lc2", "lt1", "lt3", "lc1", "lt3", "925 1200 1075 1200", "1000 1125 1000 1275", "ci 1000 1200 75"),
+            Harness.Draw("5", ThreePoints, "Stenkai.dat", Settings("TextBox10=1200", "ComboBox3=1"),
+                Sub(h)
+                    h.Click("アイテムの種類", 150)
+                    h.Click("アイテムの種類", 150)
+                    h.Keys("Down")
+                    h.Keys("Down Down Down")
+                    h.Click("アイテム線種", 150)
+                    h.Click("アイテム線種", 150)
+                    h.Keys("Down Down Down")
+                End Sub))
     End Sub
 
     <Fact>
@@ -107,6 +120,17 @@ Public Class Form2Tests
             "lc3", "lc3", "lt1", "1000 800 945 800", "ci 945 800 17",
             "lc3", "lc3", "lt1", "4500 800 4555 800", "ci 4555 800 17", "lc1")
         For Each strX As String In New String() {"1000", "1750", "2750", "3750", "4500"}
+            strExpected &= Lines("lc1", "lt1", strX & " 800 " & strX & " 730", "ci " & strX & " 730 17")
+        Next
+        Assert.Equal(strExpected, strOut)
+
+        ' A 3000 span, a whole number of spacings: brackets at 1000, 1500, 2500, 3500 and 4000.
+        ' 終端ブラケット clears 終端曲げなし, so with it taken off again the far end is bent.
+        strOut = Run("6", Header & "hp1 1000 0" & vbCrLf & "hp2 4000 0" & vbCrLf,
+            Settings("TextBox13=800", "ComboBox4=0", "ComboBox10=2"), "始端ブラケット", "終端曲げなし", "終端ブラケット", "終端ブラケット")
+        strExpected = Lines("lt1", "lc1", "1055 800 3953 800", "1062.3 768 3961 768", "ci 3953 783 17 253.072486935853 45 1 45",
+            "lc3", "lc3", "lt1", "1000 800 945 800", "ci 945 800 17", "lc1")
+        For Each strX As String In New String() {"1000", "1500", "2500", "3500", "4000"}
             strExpected &= Lines("lc1", "lt1", strX & " 800 " & strX & " 730", "ci " & strX & " 730 17")
         Next
         Assert.Equal(strExpected, strOut)
@@ -144,6 +168,24 @@ Public Class Form2Tests
             h.AnswerUntilEnded(3)
             Assert.Null(h.ReadFile("temp.txt"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub TooFewPoints_EndWithTheirMessageAndDrawNothing()
+        Dim Check As Action(Of String, String, String(), String) =
+            Sub(strMode, strPoints, strSettings, strExpected)
+                Using h As New Harness(Header & strPoints)
+                    h.WriteLines("Stenkai.dat", strSettings)
+                    h.Start(strMode)
+                    h.Press("Return")
+                    h.Press("Return", 2)     ' the message over the form
+                    Assert.True(h.HasExited())
+                    Assert.Equal(strExpected, h.ReadFile("temp.txt"))
+                End Using
+            End Sub
+        ' No point (the wall, with a caption to place): nothing written; the baseboard of one.
+        Check("2", "", Settings("TextBox1=2400", "TextBox16=A壁", "ComboBox1=0", "ComboBox9=0"), Nothing)
+        Check("3", "hp1 1000 0" & vbCrLf, Settings("TextBox17=120", "ComboBox7=1"), Lines("lc2"))
     End Sub
 
     <Fact>
