@@ -95,7 +95,7 @@ Partial Public Class Form1
         ' overwrite the shared fields dblLR_WakuMitsuke and dblUp_WakuMitsuke, so later calls see
         ' the changed values. Any other prefix leaves those fields as they are and the bottom
         ' inset at zero.
-        Select Case StrConv(VBStrings.Mid(Label32.Text, 1, 2), VbStrConv.Uppercase)
+        Select Case StrConv(Strings.Mid(Label32.Text, 1, 2), VbStrConv.Uppercase)
             Case "AD"
                 dblLR_WakuMitsuke = dblAD_L_R_HirakiWaku
                 dblOutCalc2 = dblAD_U_L_HirakiWaku

@@ -53,7 +53,7 @@ Partial Public Class Form1
         strWriteBuff.Append("lt1" & vbCrLf)
 
         ' The fitting code's first two letters: aluminium (AW, AD), fusuma (F-) or other.
-        Select Case StrConv(VBStrings.Mid(Label32.Text, 1, 2), VbStrConv.Uppercase)
+        Select Case StrConv(Strings.Mid(Label32.Text, 1, 2), VbStrConv.Uppercase)
             Case "AW", "AD"
                 strType_2 = "AL"
             Case "F-"
