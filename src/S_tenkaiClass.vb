@@ -74,7 +74,7 @@ Public Class S_tenkaiClass
                     ' match, the last one wins.
                     If Strings.Left(strBuff, 3) = "hp1" Then
                         'ポイント読み込み
-                        Dim arrstrGet() As String = Split2.b(strBuff, " ")
+                        Dim arrstrGet() As String = Split2.SplitWithoutEmpty(strBuff, " ")
                         '基準点座標を出力
                         .dblReferencePointX = CDbl(arrstrGet(1))
                         .dblReferencePointY = CDbl(arrstrGet(2))

@@ -332,7 +332,7 @@ Public Class jwc_tenp_read
                             Case "hcd"
                                 JwcTempData.SudtHeader.strHcd = strData.Split(" "c)
                             Case "hcc"
-                                JwcTempData.SudtHeader.strHcc = Split2.b(strData, " ")
+                                JwcTempData.SudtHeader.strHcc = Split2.SplitWithoutEmpty(strData, " ")
                             Case "fil"
 
                                 JwcTempData.SudtHeader.strJwc_Temp_FileName = Mid(strData, 6)
@@ -354,7 +354,7 @@ Public Class jwc_tenp_read
                         ' 3-character keys above.
                         Select Case Left(strData, 2)
                             Case "hp" '趯
-                                JwcTempData.SudtHeader.strHp1 = Split2.b(strData, " ")
+                                JwcTempData.SudtHeader.strHp1 = Split2.SplitWithoutEmpty(strData, " ")
                                 ' Appends one column and copies the first three fields of the hp
                                 ' line into it.
                                 ReDim Preserve JwcTempData.SudtHeader.strHp(2, UBound(JwcTempData.SudtHeader.strHp, 2) + 1)

@@ -7,7 +7,7 @@ Public Class PartsTests
 
     <Fact>
     Public Sub Split2_DropsTheEmptyFieldsOfDoubledSpaces()
-        Assert.Equal(New String() {"hcc", "1", "2", "3"}, Split2.b("hcc  1  2   3", " "))
+        Assert.Equal(New String() {"hcc", "1", "2", "3"}, Split2.SplitWithoutEmpty("hcc  1  2   3", " "))
     End Sub
 
     <Fact>
