@@ -29,7 +29,6 @@ Partial Public Class Form1
     Private Sub MakeForthHikitigai(ByVal strType As String, ByVal strType_2 As String)
         Dim dblScX As Double
         Dim dblScY As Double
-        Dim i As Integer
 
         ' An unknown type only shows a message, and the method still goes on and draws.
         Select Case strType
@@ -86,9 +85,7 @@ Partial Public Class Form1
         '寸法の鑑作成
         Dim i As Integer
         Dim iValue As Integer
-        Dim strMinna As String
         Dim strHantei As String
-        Dim strMoziColor As String
 
         strHantei = ""
 
@@ -117,10 +114,8 @@ Partial Public Class Form1
         ' "R" takes its panel count from NumericUpDown2, and every other type from NumericUpDown1.
         If strType = "R" Then
             iValue = Val(NumericUpDown2.Value.ToString)
-            strMinna = "S"
         Else
             iValue = Val(NumericUpDown1.Value.ToString)
-            strMinna = "N"
         End If
 
         ' A count of zero still draws one panel. The coordinate lists must hold at least iValue

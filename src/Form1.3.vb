@@ -14,18 +14,17 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Calc_HikiSyouziPoint(ByVal dblX1 As Double, ByVal dblY1 As Double, ByVal dblX2 As Double, ByVal dblY2 As Double, ByVal strType_2 As String, ByVal strType_3 As String)
 
-        Dim c As Double
-        Dim d As Double
-        Dim e As Double
-        Dim f As Double
-        Dim g As Double
-        Dim h As Double
-        Dim i As Double
-        Dim j As Double
-        Dim k As Double
-        Dim l As Double
-        Dim m As Double
-        Dim n As Double
+        Dim dblCenterX As Double
+        Dim dblMarkLength As Double
+        Dim dblMarkX1 As Double
+        Dim dblMarkX2 As Double
+        Dim dblArrowX1 As Double
+        Dim dblArrowX2 As Double
+        Dim dblMarkY As Double
+        Dim dblArrowY As Double
+        Dim dblArrowAngle As Double
+        Dim dblArrowLength As Double
+        Dim dblShita As Double
 
         Dim arlX As New System.Collections.ArrayList
         Dim arlY As New System.Collections.ArrayList
@@ -36,36 +35,36 @@ Partial Public Class Form1
         Dim sbWrite2 As New System.Text.StringBuilder
 
 
-        ' d and m are lengths in drawing units. l is an angle in degrees, converted to radians
+        ' The two lengths are in drawing units. The angle is in degrees, converted to radians
         ' below.
-        d = 400             '基準箇所の長さ
-        m = 200
-        l = 20
+        dblMarkLength = 400             '基準箇所の長さ
+        dblArrowLength = 200
+        dblArrowAngle = 20
         Dim strTemp As String
         strTemp = StrConv(Mid(Label32.Text, 1, 2), VbStrConv.Uppercase)
 
         ' Only the first two characters of Label32 are compared, in upper case. With no match, the
-        ' frame widths keep their current values and n stays 0.
+        ' frame widths keep their current values and dblShita stays 0.
         If strTemp = "AD" Then
             dblLR_WakuMitsuke = dblAD_L_R_HirakiWaku
-            n = dblAD_U_L_HirakiWaku
+            dblShita = dblAD_U_L_HirakiWaku
             dblUp_WakuMitsuke = dblAD_U_L_HirakiWaku
         ElseIf strTemp = "AW" Then
-            ' For AW the left/right and top widths are left as they are; only n is set.
+            ' For AW the left/right and top widths are left as they are; only dblShita is set.
             dblLR_WakuMitsuke = dblLR_WakuMitsuke
-            n = dblLu_WakuMitsuke
+            dblShita = dblLu_WakuMitsuke
             dblUp_WakuMitsuke = dblUp_WakuMitsuke
         ElseIf strTemp = "F-" Then
             dblLR_WakuMitsuke = dblFusumaWaku
-            n = dblFusumaWaku
+            dblShita = dblFusumaWaku
             dblUp_WakuMitsuke = dblFusumaWaku
         End If
 
         'チェックボックスで、上枠はね出し寸法を入れるように変更2008/09/18
         If CheckBox5.Checked = True Then
-            ' Val returns 0 for non-numeric text. n then lifts the lower points and sets the
-            ' height of every kick line, which is drawn at arlY(0) = dblY1 + n.
-            n = Val(TextBox12.Text)
+            ' Val returns 0 for non-numeric text. dblShita then lifts the lower points and sets
+            ' the height of every kick line, which is drawn at arlY(0) = dblY1 + dblShita.
+            dblShita = Val(TextBox12.Text)
         End If
 
         ' Points 0-3 trace the left opening (bottom, top, top, bottom) and points 4-7 the right
@@ -76,48 +75,46 @@ Partial Public Class Form1
 
         'アール組み上枠のVerUp
         arlX.Add(dblX1 + dblLR_WakuMitsuke)
-        arlY.Add(dblY1 + n)
+        arlY.Add(dblY1 + dblShita)
         arlX.Add(dblX1 + dblLR_WakuMitsuke)
         arlY.Add(dblY2 - dblUp_WakuMitsuke)
         dblWakuChu_X = dblX1 + dblWaku_W
         arlX.Add(dblWakuChu_X - dblLR_WakuMitsuke / 2)
         arlY.Add(dblY2 - dblUp_WakuMitsuke)
         arlX.Add(dblWakuChu_X - dblLR_WakuMitsuke / 2)
-        arlY.Add(dblY1 + n)
+        arlY.Add(dblY1 + dblShita)
         arlX.Add(dblWakuChu_X + dblLR_WakuMitsuke / 2)
-        arlY.Add(dblY1 + n)
+        arlY.Add(dblY1 + dblShita)
         arlX.Add(dblWakuChu_X + dblLR_WakuMitsuke / 2)
         arlY.Add(dblY2 - dblUp_WakuMitsuke)
         arlX.Add(dblX2 - dblLR_WakuMitsuke)
         arlY.Add(dblY2 - dblUp_WakuMitsuke)
         arlX.Add(dblX2 - dblLR_WakuMitsuke)
-        arlY.Add(dblY1 + n)
+        arlY.Add(dblY1 + dblShita)
 
         '基準巾計算
-        c = arlX(3) + dblLR_WakuMitsuke / 2
-        ' At this point c is the frame centre X, because arlX(3) + LR/2 equals dblWakuChu_X. e and
-        ' f are the ends of a 400-long mark centred on it. Centre 900 gives e = 700 and f = 1100.
-        e = c - d / 2
-        f = c + d / 2
-        ' c is reused here as a Y value, 40% of the height above dblY1. For Y 0..2000, c = 800.
-        c = dblY1 + (dblY2 - dblY1) / 2 * 0.8
-        i = c
-        j = c
+        dblCenterX = arlX(3) + dblLR_WakuMitsuke / 2
+        ' dblCenterX is the frame centre X, because arlX(3) + LR/2 equals dblWakuChu_X. The mark
+        ' is 400 long and centred on it: centre 900 gives dblMarkX1 = 700 and dblMarkX2 = 1100.
+        dblMarkX1 = dblCenterX - dblMarkLength / 2
+        dblMarkX2 = dblCenterX + dblMarkLength / 2
+        ' The mark sits 40% of the height above dblY1. For Y 0..2000, dblMarkY = 800.
+        dblMarkY = dblY1 + (dblY2 - dblY1) / 2 * 0.8
         ' The diagonal is 200 long at 20 degrees. It rises by about 68.4 and runs in by about
-        ' 187.9. From e = 700 at y 800 it ends near (887.9, 868.4), or mirrored from f to h near
-        ' 912.1.
-        k = i + m * Math.Sin(l * Math.PI / 180)
-        g = e + m * Math.Cos(l * Math.PI / 180)
-        h = f - m * Math.Cos(l * Math.PI / 180)
+        ' 187.9. From dblMarkX1 = 700 at y 800 it ends near (887.9, 868.4), or mirrored from
+        ' dblMarkX2 near 912.1.
+        dblArrowY = dblMarkY + dblArrowLength * Math.Sin(dblArrowAngle * Math.PI / 180)
+        dblArrowX1 = dblMarkX1 + dblArrowLength * Math.Cos(dblArrowAngle * Math.PI / 180)
+        dblArrowX2 = dblMarkX2 - dblArrowLength * Math.Cos(dblArrowAngle * Math.PI / 180)
 
         'テキシマ上に
         strWriteBuff.Append("lt1" & vbCrLf)
         ' The reference mark always goes to strWriteBuff, so it is drawn whatever strType_2 is.
-        strWriteBuff.Append(Write_Line_Data(e, i, f, j))
+        strWriteBuff.Append(Write_Line_Data(dblMarkX1, dblMarkY, dblMarkX2, dblMarkY))
         If strType_3 = "L" Then
-            strWriteBuff.Append(Write_Line_Data(e, i, g, k))
+            strWriteBuff.Append(Write_Line_Data(dblMarkX1, dblMarkY, dblArrowX1, dblArrowY))
         Else
-            strWriteBuff.Append(Write_Line_Data(f, j, h, k))
+            strWriteBuff.Append(Write_Line_Data(dblMarkX2, dblMarkY, dblArrowX2, dblArrowY))
         End If
 
         'DXF取り込み時の時は引き手画像と本体図の引き手を入れ替える 2009/0109

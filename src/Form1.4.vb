@@ -29,7 +29,7 @@ Partial Public Class Form1
     Dim strKickColor As String ' キック色
 
 
-#Region " 開き串 "
+#Region " 開き戸 "
 
     ''' <summary>
     ''' Draws a swing door at each panel position from CalcTateguPoint: inner frame, swing marks,
@@ -39,7 +39,6 @@ Partial Public Class Form1
 
         Dim intLoop As Integer
         Dim intTateguNumber As Integer
-        Dim strDoorType As String ' N:ノーマル、S:窓無し
 
         ' An unknown type only shows a message and does not stop the drawing. "R" reads the count
         ' from NumericUpDown2, anything else from NumericUpDown1.
@@ -60,10 +59,8 @@ Partial Public Class Form1
 
         If strType = "R" Then
             intTateguNumber = Val(NumericUpDown2.Value.ToString)
-            strDoorType = "S"
         Else
             intTateguNumber = Val(NumericUpDown1.Value.ToString)
-            strDoorType = "N"
         End If
         ' A zero count still draws one door, so index 0 of the coordinate lists is always read.
         ' MakeFix and MakeHikitigai draw nothing for zero.
@@ -80,16 +77,16 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Draws one opening from X1 to X2, with Y1 at the bottom and Y2 at the top. It is a single
-    ''' leaf for RadioButton9 or a pair split at dblOutCalc1 for RadioButton10 and RadioButton11,
+    ''' leaf for RadioButton9 or a pair split at dblSplitX for RadioButton10 and RadioButton11,
     ''' and all output goes to strWriteBuff.
     ''' </summary>
     Private Sub Calc_HirakiSyouziPoint(ByVal dblX1 As Double, ByVal dblY1 As Double, ByVal dblX2 As Double, ByVal dblY2 As Double, ByVal strType_2 As String)
 
         Dim objWaku_X As New ArrayList
         Dim objWaku_Y As New ArrayList
-        Dim dblOutCalc1 As Double
-        Dim dblOutCalc2 As Double
-        Dim dblkek_xkek As Double
+        Dim dblSplitX As Double
+        Dim dblShita As Double
+        Dim dblCenterY As Double
 
         ' The first two letters of Label32, uppercased, pick the frame widths. "AD" and "F-"
         ' overwrite the shared fields dblLR_WakuMitsuke and dblUp_WakuMitsuke, so later calls see
@@ -98,39 +95,39 @@ Partial Public Class Form1
         Select Case StrConv(Strings.Mid(Label32.Text, 1, 2), VbStrConv.Uppercase)
             Case "AD"
                 dblLR_WakuMitsuke = dblAD_L_R_HirakiWaku
-                dblOutCalc2 = dblAD_U_L_HirakiWaku
+                dblShita = dblAD_U_L_HirakiWaku
                 dblUp_WakuMitsuke = dblAD_U_L_HirakiWaku
             Case "AW"
                 dblLR_WakuMitsuke = dblLR_WakuMitsuke
-                dblOutCalc2 = dblLu_WakuMitsuke
+                dblShita = dblLu_WakuMitsuke
                 dblUp_WakuMitsuke = dblUp_WakuMitsuke
             Case "F-"
                 dblLR_WakuMitsuke = dblFusumaWaku
-                dblOutCalc2 = dblFusumaWaku
+                dblShita = dblFusumaWaku
                 dblUp_WakuMitsuke = dblFusumaWaku
         End Select
 
         ' CheckBox5 replaces the bottom inset with the TextBox12 value. The same box also decides
         ' below whether a bottom line is drawn.
         If CheckBox5.Checked = True Then
-            dblOutCalc2 = Val(TextBox12.Text)
+            dblShita = Val(TextBox12.Text)
         End If
 
         ' Vertical midpoint where the swing lines meet the jamb; e.g. Y1 = 0 and Y2 = 2000 give
         ' 1000.
-        dblkek_xkek = (dblY2 + dblY1) / 2
+        dblCenterY = (dblY2 + dblY1) / 2
 
         ' Split of a pair of leaves: the centre for RadioButton10, e.g. X1 = 0 and X2 = 1800 give
         ' 900. For RadioButton11 it is X1 plus TextBox7 when RadioButton16 is on, else plus
         ' TextBox11. It stays 0 for RadioButton9 and is used only in the pair branches.
         Select Case True
             Case RadioButton10.Checked
-                dblOutCalc1 = (dblX1 + dblX2) / 2
+                dblSplitX = (dblX1 + dblX2) / 2
             Case RadioButton11.Checked
                 If RadioButton16.Checked = True Then
-                    dblOutCalc1 = dblX1 + Val(TextBox7.Text)
+                    dblSplitX = dblX1 + Val(TextBox7.Text)
                 Else
-                    dblOutCalc1 = dblX1 + Val(TextBox11.Text)
+                    dblSplitX = dblX1 + Val(TextBox11.Text)
                 End If
         End Select
 
@@ -143,7 +140,7 @@ Partial Public Class Form1
                         ' X1 = 0, X2 = 1800 and a side width of 40 give 40 and 1760. Points run
                         ' bottom-left, top-left, top-right, bottom-right.
                         objWaku_X.Add(dblX1 + dblLR_WakuMitsuke)
-                        objWaku_Y.Add(dblY1 + dblOutCalc2)
+                        objWaku_Y.Add(dblY1 + dblShita)
 
                         objWaku_X.Add(dblX1 + dblLR_WakuMitsuke)
                         objWaku_Y.Add(dblY2 - dblUp_WakuMitsuke)
@@ -152,7 +149,7 @@ Partial Public Class Form1
                         objWaku_Y.Add(dblY2 - dblUp_WakuMitsuke)
 
                         objWaku_X.Add(dblX2 - dblLR_WakuMitsuke)
-                        objWaku_Y.Add(dblY1 + dblOutCalc2)
+                        objWaku_Y.Add(dblY1 + dblShita)
 
                         strWriteBuff.Append(Write_Line_Data(objWaku_X.Item(0), objWaku_Y.Item(0), objWaku_X.Item(1), objWaku_Y.Item(1)))
                         strWriteBuff.Append(Write_Line_Data(objWaku_X.Item(1), objWaku_Y.Item(1), objWaku_X.Item(2), objWaku_Y.Item(2)))
@@ -171,28 +168,28 @@ Partial Public Class Form1
                         ' Points 0 to 3 are the left leaf, ending a side width short of the split.
                         ' Points 4 to 7 are the right leaf, starting a side width past it.
                         objWaku_X.Add(dblX1 + dblLR_WakuMitsuke)
-                        objWaku_Y.Add(dblY1 + dblOutCalc2)
+                        objWaku_Y.Add(dblY1 + dblShita)
 
                         objWaku_X.Add(dblX1 + dblLR_WakuMitsuke)
                         objWaku_Y.Add(dblY2 - dblUp_WakuMitsuke)
 
-                        objWaku_X.Add(dblOutCalc1 - dblLR_WakuMitsuke)
+                        objWaku_X.Add(dblSplitX - dblLR_WakuMitsuke)
                         objWaku_Y.Add(dblY2 - dblUp_WakuMitsuke)
 
-                        objWaku_X.Add(dblOutCalc1 - dblLR_WakuMitsuke)
-                        objWaku_Y.Add(dblY1 + dblOutCalc2)
+                        objWaku_X.Add(dblSplitX - dblLR_WakuMitsuke)
+                        objWaku_Y.Add(dblY1 + dblShita)
 
-                        objWaku_X.Add(dblOutCalc1 + dblLR_WakuMitsuke)
-                        objWaku_Y.Add(dblY1 + dblOutCalc2)
+                        objWaku_X.Add(dblSplitX + dblLR_WakuMitsuke)
+                        objWaku_Y.Add(dblY1 + dblShita)
 
-                        objWaku_X.Add(dblOutCalc1 + dblLR_WakuMitsuke)
-                        objWaku_Y.Add(dblY2 - dblUp_WakuMitsuke)
-
-                        objWaku_X.Add(dblX2 - dblLR_WakuMitsuke)
+                        objWaku_X.Add(dblSplitX + dblLR_WakuMitsuke)
                         objWaku_Y.Add(dblY2 - dblUp_WakuMitsuke)
 
                         objWaku_X.Add(dblX2 - dblLR_WakuMitsuke)
-                        objWaku_Y.Add(dblY1 + dblOutCalc2)
+                        objWaku_Y.Add(dblY2 - dblUp_WakuMitsuke)
+
+                        objWaku_X.Add(dblX2 - dblLR_WakuMitsuke)
+                        objWaku_Y.Add(dblY1 + dblShita)
 
                         strWriteBuff.Append(Write_Line_Data(objWaku_X.Item(0), objWaku_Y.Item(0), objWaku_X.Item(1), objWaku_Y.Item(1)))
                         strWriteBuff.Append(Write_Line_Data(objWaku_X.Item(1), objWaku_Y.Item(1), objWaku_X.Item(2), objWaku_Y.Item(2)))
@@ -219,7 +216,7 @@ Partial Public Class Form1
                     strWriteBuff.Append("lc" & strKickColor & vbCrLf)
                     strWriteBuff.Append("lt1" & vbCrLf)
 
-                    strWriteBuff.Append(Write_Line_Data(dblX1, dblY1 + dblOutCalc2, dblX2, dblY1 + dblOutCalc2))
+                    strWriteBuff.Append(Write_Line_Data(dblX1, dblY1 + dblShita, dblX2, dblY1 + dblShita))
 
                 End If
 
@@ -237,8 +234,8 @@ Partial Public Class Form1
                     ' of that side and the handle at the bottom of the other. RadioButton17
                     ' mirrors this, and if neither is checked no swing mark is drawn.
                     Case RadioButton16.Checked ' 差し鴨居の左
-                        strWriteBuff.Append(Write_Line_Data(dblX2, dblY2, dblX1, dblkek_xkek))
-                        strWriteBuff.Append(Write_Line_Data(dblX2, dblY1, dblX1, dblkek_xkek))
+                        strWriteBuff.Append(Write_Line_Data(dblX2, dblY2, dblX1, dblCenterY))
+                        strWriteBuff.Append(Write_Line_Data(dblX2, dblY1, dblX1, dblCenterY))
 
                         If CheckBox2.Checked = True Then
                             MakeCloser(dblX1, dblY2, "L")
@@ -247,8 +244,8 @@ Partial Public Class Form1
                             MakeTotte(dblX2, dblY1, "L")
                         End If
                     Case RadioButton17.Checked
-                        strWriteBuff.Append(Write_Line_Data(dblX1, dblY2, dblX2, dblkek_xkek))
-                        strWriteBuff.Append(Write_Line_Data(dblX1, dblY1, dblX2, dblkek_xkek))
+                        strWriteBuff.Append(Write_Line_Data(dblX1, dblY2, dblX2, dblCenterY))
+                        strWriteBuff.Append(Write_Line_Data(dblX1, dblY1, dblX2, dblCenterY))
                         If CheckBox2.Checked = True Then
                             MakeCloser(dblX2, dblY2, "R")
                         End If
@@ -261,10 +258,10 @@ Partial Public Class Form1
             Case RadioButton10.Checked, RadioButton11.Checked ' 芯 or 指定
                 ' Each leaf gets a pair of lines from the ends of the split to the midpoint of its
                 ' own jamb.
-                strWriteBuff.Append(Write_Line_Data(dblOutCalc1, dblY2, dblX1, dblkek_xkek))
-                strWriteBuff.Append(Write_Line_Data(dblOutCalc1, dblY1, dblX1, dblkek_xkek))
-                strWriteBuff.Append(Write_Line_Data(dblOutCalc1, dblY2, dblX2, dblkek_xkek))
-                strWriteBuff.Append(Write_Line_Data(dblOutCalc1, dblY1, dblX2, dblkek_xkek))
+                strWriteBuff.Append(Write_Line_Data(dblSplitX, dblY2, dblX1, dblCenterY))
+                strWriteBuff.Append(Write_Line_Data(dblSplitX, dblY1, dblX1, dblCenterY))
+                strWriteBuff.Append(Write_Line_Data(dblSplitX, dblY2, dblX2, dblCenterY))
+                strWriteBuff.Append(Write_Line_Data(dblSplitX, dblY1, dblX2, dblCenterY))
                 If CheckBox2.Checked = True Then
                     ' Closers go on both jambs for the centre split. For a given split only the
                     ' left one is used when RadioButton16 is on, otherwise only the right.
@@ -282,24 +279,24 @@ Partial Public Class Form1
                 If RadioButton11.Checked = True Then ' 指定との時
                     If CheckBox3.Checked = True Then ' とってつけたの時
                         If RadioButton16.Checked = True Then ' 指定左とってつけたの時
-                            MakeTotte(dblOutCalc1, dblY1, "L")
+                            MakeTotte(dblSplitX, dblY1, "L")
                         Else
-                            MakeTotte(dblOutCalc1, dblY1, "R")
+                            MakeTotte(dblSplitX, dblY1, "R")
                         End If
                     End If
 
                 Else ' 芯との時
                     ' For a centre split both handles are drawn, whether or not CheckBox3 is
                     ' checked.
-                    MakeTotte(dblOutCalc1, dblY1, "L") ' すべて
-                    MakeTotte(dblOutCalc1, dblY1, "R") ' すべて
+                    MakeTotte(dblSplitX, dblY1, "L") ' すべて
+                    MakeTotte(dblSplitX, dblY1, "R") ' すべて
                 End If
 
                 ' The split itself is a full-height line of type 1.
                 strWriteBuff.Append("lc" & strTateguColor & vbCrLf)
                 strWriteBuff.Append("lt1" & vbCrLf)
 
-                strWriteBuff.Append(Write_Line_Data(dblOutCalc1, dblY1, dblOutCalc1, dblY2))
+                strWriteBuff.Append(Write_Line_Data(dblSplitX, dblY1, dblSplitX, dblY2))
 
         End Select
 
@@ -317,7 +314,6 @@ Partial Public Class Form1
 
         Dim intLoop As Integer
         Dim intTateguNumber As Integer
-        Dim strDoorType As String ' N:ノーマル、S:窓無し
 
         Select Case strType
             Case "R"
@@ -336,10 +332,8 @@ Partial Public Class Form1
 
         If strType = "R" Then
             intTateguNumber = Val(NumericUpDown2.Value.ToString)
-            strDoorType = "S"
         Else
             intTateguNumber = Val(NumericUpDown1.Value.ToString)
-            strDoorType = "N"
         End If
 
         CalcTateguPoint(strType)
@@ -386,7 +380,6 @@ Partial Public Class Form1
 
         Dim intLoop As Integer
         Dim intTateguNumber As Integer
-        Dim strDoorType As String ' N:ノーマル、S:窓無し
 
         Select Case strType
             Case "R"
@@ -405,10 +398,8 @@ Partial Public Class Form1
 
         If strType = "R" Then
             intTateguNumber = Val(NumericUpDown2.Value.ToString)
-            strDoorType = "S"
         Else
             intTateguNumber = Val(NumericUpDown1.Value.ToString)
-            strDoorType = "N"
         End If
 
         CalcTateguPoint(strType)

@@ -224,11 +224,11 @@ Partial Public Class Form1
         dblB2 = dblLineX4 - dblLineX3
         dblC2 = dblLineX3 * dblLineY4 - dblLineX4 * dblLineY3
 
-        Dim blnDeno As Double
+        Dim dblDeno As Double
         Dim pstPoint As Point
 
-        blnDeno = dblA1 * dblB2 - dblA2 * dblB1
-        If Math.Abs(blnDeno) < ZERO Then
+        dblDeno = dblA1 * dblB2 - dblA2 * dblB1
+        If Math.Abs(dblDeno) < ZERO Then
 
             ' The lines are parallel or the same line and no crossing is computed, so callers must
             ' test shtInfomation before reading the coordinates.
@@ -243,8 +243,8 @@ Partial Public Class Form1
 
         ' Example: (0,0)-(2,2) and (0,2)-(2,0) give A1=-2, B1=2, C1=0, A2=2, B2=2, C2=-4 and
         ' denominator -8. The crossing is (1,1) with shtInfomation 4.
-        pstPoint.dblX = (dblB1 * dblC2 - dblB2 * dblC1) / blnDeno
-        pstPoint.dblY = (dblA2 * dblC1 - dblA1 * dblC2) / blnDeno
+        pstPoint.dblX = (dblB1 * dblC2 - dblB2 * dblC1) / dblDeno
+        pstPoint.dblY = (dblA2 * dblC1 - dblA1 * dblC2) / dblDeno
 
         If pstPoint.shtInfomation = 1 Then
             If JudgePointInRect(pstPoint.dblX, pstPoint.dblY, dblLineX1, dblLineY1, dblLineX2, dblLineY2) Then
@@ -309,17 +309,17 @@ Partial Public Class Form1
         Dim jwc As jwc_tenp_read
         jwc = jwc_Array
 
-        Dim dblCancelPerpendicular As String
+        Dim dblCancelPerpendicular As Double
 
         Dim dblBackPerpendicular As Double
 
         dblCancelPerpendicular = _
-            GetPerpendicular.GetPerpendicular((FM1.dblReferenceLineX1), (FM1.dblReferenceLineY1), _
-            (FM1.dblReferenceLineX2), (FM1.dblReferenceLineY2), jwc.JwcTempData.SudtHeader.strHp(1, 1), jwc.JwcTempData.SudtHeader.strHp(2, 1))
+            GetPerpendicular.GetPerpendicular(FM1.dblReferenceLineX1, FM1.dblReferenceLineY1, _
+            FM1.dblReferenceLineX2, FM1.dblReferenceLineY2, jwc.JwcTempData.SudtHeader.strHp(1, 1), jwc.JwcTempData.SudtHeader.strHp(2, 1))
 
         dblBackPerpendicular = _
-            GetPerpendicular.GetPerpendicular((FM1.dblReferenceLineX1), (FM1.dblReferenceLineY1), _
-            (FM1.dblReferenceLineX2), (FM1.dblReferenceLineY2), jwc.JwcTempData.SudtHeader.strHp(1, 2), jwc.JwcTempData.SudtHeader.strHp(2, 2))
+            GetPerpendicular.GetPerpendicular(FM1.dblReferenceLineX1, FM1.dblReferenceLineY1, _
+            FM1.dblReferenceLineX2, FM1.dblReferenceLineY2, jwc.JwcTempData.SudtHeader.strHp(1, 2), jwc.JwcTempData.SudtHeader.strHp(2, 2))
 
         ' The subtraction is done in Decimal, which rounds each distance to 15 significant digits
         ' first, so tiny binary residue does not show in the width. Distances 1200 and 3000 give a
@@ -330,17 +330,17 @@ Partial Public Class Form1
         TextBox14.Text = Format(ToHalfAdjust(dblWide, 2), "####.##")
 
         ' dblL_Hanare keeps the nearer of the two distances, 1200 in the example above.
-        If CDbl(dblCancelPerpendicular) >= dblBackPerpendicular Then
+        If dblCancelPerpendicular >= dblBackPerpendicular Then
             dblL_Hanare = dblBackPerpendicular
         Else
-            dblL_Hanare = CDbl(dblCancelPerpendicular)
+            dblL_Hanare = dblCancelPerpendicular
         End If
 
     End Sub
 
     Private Sub GetTateguFugou()
 
-        Dim blnSQ As Boolean
+        Dim blnMatch As Boolean
         Dim i, intRevStingPosition As Integer
         Dim strKoshiBuff As String
         Dim strBuff As String
@@ -355,7 +355,7 @@ Partial Public Class Form1
         ' closes too.
         For i = 1 To UBound(jwc.JwcTempData.SudtMoji)
 
-            blnSQ = False
+            blnMatch = False
             strBuff = StrConv(jwc.JwcTempData.SudtMoji(i).strString, VbStrConv.Uppercase)
 
             '文字列に腰高の記号がある場合
@@ -370,7 +370,7 @@ Partial Public Class Form1
                     strKoshiBuff = Replace(strKoshiBuff, "±", "")
                     blnKoshi_Success = Double.TryParse(strKoshiBuff, dbl_Koshi_H)
                     TextBox19.Text = dbl_Koshi_H
-                    blnSQ = True
+                    blnMatch = True
                 End If
             End If
 
@@ -380,7 +380,7 @@ Partial Public Class Form1
             If System.Text.RegularExpressions.Regex.IsMatch(strBuff, "AW|AD|SD|SW|SSD|SSW|WD|LD|SPD|SPW|PW|F-|CD|ACD|GB|STD|AG|SG|BT|STW|XD|XW|PD|LHD|SSS") Then
                 ' If several items match, the last one stays shown.
                 Label32.Text = jwc.JwcTempData.SudtMoji(i).strString
-                blnSQ = True
+                blnMatch = True
             End If
 
             '文字列が数字しかない場合
@@ -393,15 +393,15 @@ Partial Public Class Form1
                     blnMadoH_Success = True
                     TextBox8.Text = dbl_Mdo_H
                     TextBox20.Text = dbl_Mdo_H
-                    blnSQ = True
+                    blnMatch = True
                 End If
             End If
 
-            If blnSQ = False Then Exit For
+            If blnMatch = False Then Exit For
 
         Next
 
-        If blnSQ = False Then
+        If blnMatch = False Then
             MsgBox("不正な値が含まれているので終了します。", MsgBoxStyle.Critical, Me.Text)
             Me.Close()
             Exit Sub
@@ -410,7 +410,7 @@ Partial Public Class Form1
 
         If blnKoshi_Success = False Then
             ' Cancel or empty input gives Val 0, which is accepted as the sill height.
-            dbl_Koshi_H = Val(DateInput("腰高を取得できませんでした。" & vbNewLine & vbNewLine & _
+            dbl_Koshi_H = Val(DataInput("腰高を取得できませんでした。" & vbNewLine & vbNewLine & _
                                         "腰高を入力してください。"))
             TextBox19.Text = dbl_Koshi_H
 
@@ -418,7 +418,7 @@ Partial Public Class Form1
 
 
         If blnMadoH_Success = False Then
-            dbl_Mdo_H = Val(DateInput("窓高を取得できませんでした。" & vbNewLine & vbNewLine & _
+            dbl_Mdo_H = Val(DataInput("窓高を取得できませんでした。" & vbNewLine & vbNewLine & _
                                       "窓高を入力してください。"))
             ' Cancel also gives 0 here, so declining the prompt closes the form. Close does not
             ' end this method, so TextBox8 is still set.
@@ -431,10 +431,8 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Function DateInput(ByVal strString As String) As String
-        Dim i As String
-        i = InputBox(strString, Me.Text)
-        DateInput = i
+    Private Function DataInput(ByVal strString As String) As String
+        DataInput = InputBox(strString, Me.Text)
     End Function
     Private Sub Write_TempTextData()
 
