@@ -189,8 +189,6 @@ Partial Public Class Form2
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function Data_Check() As Boolean
-        Dim blnThru1 As Boolean = False
-        Dim blnThru2 As Boolean = False
         strErrorStr(0) = "天井高が指定されていません。"
         strErrorStr(1) = "巾木Ｈが指定されていません。"
         strErrorStr(2) = "補強板下端Ｈが指定されていません。"
@@ -437,9 +435,6 @@ Partial Public Class Form2
         Dim x3 As Double = FM2.dblReferencePointX
         Dim y3 As Double = FM2.dblReferencePointY
 
-        Dim xc As Double
-        Dim yc As Double
-
         ' Starts at 1, so column 0 of strHp is never read. Row 1 supplies X and row 2 supplies Y.
         For intLoopCounter As Integer = 1 To UBound(jwc_Array.JwcTempData.SudtHeader.strHp, 2)
 
@@ -488,9 +483,9 @@ Partial Public Class Form2
         ' no top and bottom lines.
         Dim blnSubData, blnMakeLine As Boolean
         Dim dblKabe As Double
-        Dim dblX1, dblY1, dblX2, dblY2 As Double
-        Dim intS4 As Integer
-        Dim intE4 As Integer
+        Dim dblX1, dblY1 As Double
+        Dim intStart As Integer
+        Dim intEnd As Integer
 
         If ComboBox15.SelectedIndex <> -1 Then
             ' The layer is written as lowercase hex, e.g. index 10 gives "lya".
@@ -501,8 +496,6 @@ Partial Public Class Form2
         strWriteBuff.Append("lc" & ComboBox1.SelectedIndex + 1 & vbCrLf)
         dblKabe = Val(TextBox1.Text)
 
-        Dim strMode As String
-        Dim intReturnData As Integer
 
         Dim strCaseStr As String
         ' Booleans convert to "True"/"False", which gives keys such as "True!False" below.
@@ -535,10 +528,7 @@ Partial Public Class Form2
 
                             ' Loop index 0 is the nearest point and ZahyouX.Count - 1 the
                             ' farthest, after sorting.
-                            intReturnData = intLoopCounter
-
-
-                            Select Case intReturnData
+                            Select Case intLoopCounter
                                 Case 0
                                     blnSubData = False
                                 Case ZahyouX.Count - 1
@@ -549,10 +539,7 @@ Partial Public Class Form2
                         Case Is = "True!False"
 
 
-                            intReturnData = intLoopCounter
-
-
-                            Select Case intReturnData
+                            Select Case intLoopCounter
                                 Case ZahyouX.Count - 1
                                     blnSubData = False
                                 Case 0
@@ -562,8 +549,8 @@ Partial Public Class Form2
                         Case Is = "False!False"
 
                             blnMakeLine = True
-                            intS4 = 0
-                            intE4 = 1
+                            intStart = 0
+                            intEnd = 1
 
                     End Select
 
@@ -574,50 +561,42 @@ Partial Public Class Form2
                         ' points. For example, with 5 points it runs from index 1 to 3.
                         Case Is = "True!True"
 
-                            intReturnData = intLoopCounter
-
-                            Select Case intReturnData
+                            Select Case intLoopCounter
                                 Case intMaxValu, intMinValu
                                     blnSubData = True
                                 Case Else
                                     blnSubData = False
                             End Select
-                            intS4 = intMinValu_2
-                            intE4 = intMaxValu_2
+                            intStart = intMinValu_2
+                            intEnd = intMaxValu_2
 
                         Case Is = "False!True"
 
-                            intReturnData = intLoopCounter
-
-
-                            Select Case intReturnData
+                            Select Case intLoopCounter
                                 Case intMaxValu
                                     blnSubData = True
                                 Case Else
                                     blnSubData = False
                             End Select
-                            intS4 = intMinValu
-                            intE4 = intMaxValu_2
+                            intStart = intMinValu
+                            intEnd = intMaxValu_2
 
                         Case Is = "True!False"
 
-                            intReturnData = intLoopCounter
-
-
-                            Select Case intReturnData
+                            Select Case intLoopCounter
                                 Case intMinValu
                                     blnSubData = True
                                 Case Else
                                     blnSubData = False
                             End Select
-                            intS4 = intMinValu_2
-                            intE4 = intMaxValu
+                            intStart = intMinValu_2
+                            intEnd = intMaxValu
 
                         Case Is = "False!False"
 
                             blnSubData = False
-                            intS4 = intMinValu
-                            intE4 = intMaxValu
+                            intStart = intMinValu
+                            intEnd = intMaxValu
                     End Select
 
 
@@ -647,8 +626,8 @@ Partial Public Class Form2
 
             strWriteBuff.Append("lt1" & vbCrLf)
             strWriteBuff.Append("lc" & ComboBox1.SelectedIndex + 1 & vbCrLf)
-            strWriteBuff.Append(ZahyouX(intS4) & " " & ZahyouY(intS4) & " " & ZahyouX(intE4) & " " & ZahyouY(intE4) & vbCrLf)
-            strWriteBuff.Append(ZahyouX(intS4) & " " & ZahyouY(intS4) + dblKabe & " " & ZahyouX(intE4) & " " & ZahyouY(intE4) + dblKabe & vbCrLf)
+            strWriteBuff.Append(ZahyouX(intStart) & " " & ZahyouY(intStart) & " " & ZahyouX(intEnd) & " " & ZahyouY(intEnd) & vbCrLf)
+            strWriteBuff.Append(ZahyouX(intStart) & " " & ZahyouY(intStart) + dblKabe & " " & ZahyouX(intEnd) & " " & ZahyouY(intEnd) + dblKabe & vbCrLf)
 
         End If
 
@@ -661,13 +640,13 @@ Partial Public Class Form2
             dblY1 = ZahyouY(0) - dblSakuzuMenHanare
 
 
-            Dim inttsub As Integer = ComboBox9.SelectedIndex + 1
+            Dim intMojiType As Integer = ComboBox9.SelectedIndex + 1
             With jwc_Array
-                strWriteBuff.Append("cn" & inttsub & vbCrLf)
+                strWriteBuff.Append("cn" & intMojiType & vbCrLf)
                 Dim dblMojiw As Double
                 Dim dblUnderLine As Double
 
-                dblMojiw = Moji_Wide(TextBox16.Text, .JwcTempData.SudtHeader.strHcw(inttsub), .JwcTempData.SudtHeader.strHcd(inttsub))
+                dblMojiw = Moji_Wide(TextBox16.Text, .JwcTempData.SudtHeader.strHcw(intMojiType), .JwcTempData.SudtHeader.strHcd(intMojiType))
                 ' strDefGlay is parsed as hex and then shifted by one to index strHs.
                 dblUnderLine = dblMojiw * Val(.JwcTempData.SudtHeader.strHs(CInt("&H" & .JwcTempData.SudtHeader.strDefGlay) + 1))
                 ' Chr(34) is written before the text itself.

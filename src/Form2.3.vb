@@ -157,9 +157,9 @@ GetFileName_Exit:
         Dim intLoopCount As Integer
         Dim intHandrailType As Integer
         Dim strLHandrailFlg As String
-        Dim strLangeKabeFlg As String
+        Dim strLKabeFlg As String
         Dim strRHandrailFlg As String
-        Dim strRangeKabeFlg As String
+        Dim strRKabeFlg As String
         Dim dblUe1 As Double
         Dim dblUe2 As Double
         Dim dblUeX As Double
@@ -170,12 +170,12 @@ GetFileName_Exit:
         Dim dblLShitaUeY As Double
         Dim dblLBraketY As Double
         Dim dblLBraketX1 As Double
-        Dim LaterBraket_X As Double
-        Dim LaterBraket_Y As Double
+        Dim dblShitaMaeX As Double
+        Dim dblUeMaeX As Double
         Dim dblRBraketX1 As Double
         Dim dblRBraketY As Double
-        Dim RearBraket_X As Double
-        Dim RearBraket_Y As Double
+        Dim dblShitaAtoX As Double
+        Dim dblUeAtoX As Double
 
         clsJwcDataRed = New jwc_tenp_read
 
@@ -184,9 +184,9 @@ GetFileName_Exit:
         ' are "True!False", "False!True" and "False!False". Both boxes checked matches no case,
         ' and the bracket X values for that end stay 0.
         strLHandrailFlg = CheckBox9.Checked
-        strLangeKabeFlg = CheckBox12.Checked
+        strLKabeFlg = CheckBox12.Checked
         strRHandrailFlg = CheckBox10.Checked
-        strRangeKabeFlg = CheckBox13.Checked
+        strRKabeFlg = CheckBox13.Checked
         dblShitaUeY = ZahyouY(0) + Val(TextBox13.Text)      '20090528ここから
         dblShitaShitaY = ZahyouY(0) + Val(TextBox13.Text)
         ' The upper pipe line is drawn 32 below the lower one. For example, with Y 0 and TextBox13
@@ -202,45 +202,45 @@ GetFileName_Exit:
             strWriteBuff.Append("ly" & StrConv(Hex(ComboBox19.SelectedIndex), vbLowerCase, 0) & vbCrLf)
         End If
         '前
-        Select Case strLHandrailFlg & "!" & strLangeKabeFlg
+        Select Case strLHandrailFlg & "!" & strLKabeFlg
             Case "True!False"
-                LaterBraket_X = ZahyouX(0) + 55
-                LaterBraket_Y = ZahyouX(0) + 62.3
+                dblShitaMaeX = ZahyouX(0) + 55
+                dblUeMaeX = ZahyouX(0) + 62.3
             Case "False!True"
-                LaterBraket_X = ZahyouX(0) - 55
-                LaterBraket_Y = ZahyouX(0) - 63
+                dblShitaMaeX = ZahyouX(0) - 55
+                dblUeMaeX = ZahyouX(0) - 63
                 dblLBraketX1 = ZahyouX(0) - 55
                 dblLBraketY = ZahyouY(0) + Val(TextBox13.Text) - 17
             Case "False!False"
                 If CheckBox14.Checked = True Then
-                    LaterBraket_X = ZahyouX(0) + 55
-                    LaterBraket_Y = ZahyouX(0) + 63
+                    dblShitaMaeX = ZahyouX(0) + 55
+                    dblUeMaeX = ZahyouX(0) + 63
                 Else
-                    LaterBraket_X = ZahyouX(0) + 47
-                    LaterBraket_Y = ZahyouX(0) + 39
+                    dblShitaMaeX = ZahyouX(0) + 47
+                    dblUeMaeX = ZahyouX(0) + 39
                     dblLBraketX1 = ZahyouX(0) + 47
                     dblLBraketY = ZahyouY(0) + Val(TextBox13.Text) - 17
                 End If
         End Select
         '後
-        Select Case strRHandrailFlg & "!" & strRangeKabeFlg
+        Select Case strRHandrailFlg & "!" & strRKabeFlg
             Case "True!False"
-                RearBraket_X = ZahyouX(ZahyouX.Count - 1) - 55
-                RearBraket_Y = ZahyouX(ZahyouX.Count - 1) - 62.3
+                dblShitaAtoX = ZahyouX(ZahyouX.Count - 1) - 55
+                dblUeAtoX = ZahyouX(ZahyouX.Count - 1) - 62.3
             Case "False!True"
-                RearBraket_X = ZahyouX(ZahyouX.Count - 1) + 55
-                RearBraket_Y = ZahyouX(ZahyouX.Count - 1) + 63
+                dblShitaAtoX = ZahyouX(ZahyouX.Count - 1) + 55
+                dblUeAtoX = ZahyouX(ZahyouX.Count - 1) + 63
                 dblRBraketX1 = ZahyouX(ZahyouX.Count - 1) + 55
                 ' The right bracket height comes from the first point, the same as the pipe lines,
                 ' not from the last point.
                 dblRBraketY = ZahyouY(0) + Val(TextBox13.Text) - 17
             Case "False!False"
                 If CheckBox15.Checked = True Then
-                    RearBraket_X = ZahyouX(ZahyouX.Count - 1) - 55
-                    RearBraket_Y = ZahyouX(ZahyouX.Count - 1) - 63
+                    dblShitaAtoX = ZahyouX(ZahyouX.Count - 1) - 55
+                    dblUeAtoX = ZahyouX(ZahyouX.Count - 1) - 63
                 Else
-                    RearBraket_X = ZahyouX(ZahyouX.Count - 1) - 47
-                    RearBraket_Y = ZahyouX(ZahyouX.Count - 1) - 39
+                    dblShitaAtoX = ZahyouX(ZahyouX.Count - 1) - 47
+                    dblUeAtoX = ZahyouX(ZahyouX.Count - 1) - 39
                     dblRBraketX1 = ZahyouX(ZahyouX.Count - 1) - 47
                     dblRBraketY = ZahyouY(0) + Val(TextBox13.Text) - 17
                 End If
@@ -251,13 +251,13 @@ GetFileName_Exit:
         strWriteBuff.Append("lc" & ComboBox4.SelectedIndex + 1 & vbCrLf)
         ' The pipe runs between the end X values chosen above for each combination of handrail and
         ' wall flags.
-        strWriteBuff.Append(LaterBraket_X & " " & dblShitaUeY & " " & _
-        RearBraket_X & " " & dblShitaShitaY & vbCrLf)
-        strWriteBuff.Append(LaterBraket_Y & " " & dblUe1 & " " & _
-        RearBraket_Y & " " & dblUe2 & vbCrLf)
+        strWriteBuff.Append(dblShitaMaeX & " " & dblShitaUeY & " " & _
+        dblShitaAtoX & " " & dblShitaShitaY & vbCrLf)
+        strWriteBuff.Append(dblUeMaeX & " " & dblUe1 & " " & _
+        dblUeAtoX & " " & dblUe2 & vbCrLf)
 
         '前
-        Select Case strLHandrailFlg & "!" & strLangeKabeFlg
+        Select Case strLHandrailFlg & "!" & strLKabeFlg
             Case "True!False"
             Case "False!True"   ' 20090528
                 strWriteBuff.Append("ci " & dblLBraketX1 & " " & dblLBraketY & " 17 22.5 174.427513064147 1 67.5" & vbCrLf)
@@ -272,7 +272,7 @@ GetFileName_Exit:
                 End If
         End Select
         '後
-        Select Case strRHandrailFlg & "!" & strRangeKabeFlg
+        Select Case strRHandrailFlg & "!" & strRKabeFlg
             Case "True!False"
             Case "False!True"   ' 20090528
                 strWriteBuff.Append("ci " & dblRBraketX1 & " " & dblRBraketY & " 17 241.822486935853 33.75 1 56.25" & vbCrLf)
@@ -302,7 +302,7 @@ GetFileName_Exit:
 
         ' The clearance from each end depends on the same flag combination that chose the pipe
         ' ends.
-        Select Case strLHandrailFlg & "!" & strLangeKabeFlg ' 20090415
+        Select Case strLHandrailFlg & "!" & strLKabeFlg ' 20090415
             Case "True!False"
                 dblClearMode1 = dblBraketHanare2
             Case "False!True"
@@ -311,7 +311,7 @@ GetFileName_Exit:
                 dblClearMode1 = dblBraketHanare1
         End Select
 
-        Select Case strRHandrailFlg & "!" & strRangeKabeFlg ' 20090415
+        Select Case strRHandrailFlg & "!" & strRKabeFlg ' 20090415
             Case "True!False"
                 dblClearMode2 = dblBraketHanare2
             Case "False!True"

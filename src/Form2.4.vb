@@ -14,37 +14,37 @@ Partial Public Class Form2
         With Me
             ''元座標
             '上
-            Dim X0 As Double = CDbl(ZahyouX(0))
-            Dim Y0 As Double = CDbl(ZahyouY(0))
+            Dim X0 As Double = ZahyouX(0)
+            Dim Y0 As Double = ZahyouY(0)
             '上更に上
-            Dim X00 As Double = CDbl(ZahyouX(0))
-            Dim Y00 As Double = CDbl(ZahyouY(0) + Val(.TextBox12.Text))
+            Dim X00 As Double = ZahyouX(0)
+            Dim Y00 As Double = ZahyouY(0) + Val(.TextBox12.Text)
 
             '下
-            Dim X1 As Double = CDbl(ZahyouX((ZahyouX.Count - 1)))
-            Dim Y1 As Double = CDbl(ZahyouY((ZahyouY.Count - 1)))
+            Dim X1 As Double = ZahyouX(ZahyouX.Count - 1)
+            Dim Y1 As Double = ZahyouY(ZahyouY.Count - 1)
             '下さらに下
-            Dim X10 As Double = CDbl(ZahyouX((ZahyouX.Count - 1)))
-            Dim Y10 As Double = CDbl(ZahyouY((ZahyouY.Count - 1)) + Val(.TextBox12.Text))
+            Dim X10 As Double = ZahyouX(ZahyouX.Count - 1)
+            Dim Y10 As Double = ZahyouY(ZahyouY.Count - 1) + Val(.TextBox12.Text)
 
             '左
-            Dim X2 As Double = CDbl(ZahyouX(0))
+            Dim X2 As Double = ZahyouX(0)
             ' Worked example: Y0 = 0, TextBox12 = 50, TextBox2 = 100 and TextBox3 = 30 give Y00 =
             ' 50, Y2 = 150 and Y20 = 120.
             Dim Y2 As Double = Y00 + Val(.TextBox2.Text)
 
 
             '左更に左
-            Dim X20 As Double = CDbl(ZahyouX(0))
+            Dim X20 As Double = ZahyouX(0)
             Dim Y20 As Double = Y2 - Val(.TextBox3.Text)
             ''元座標
 
             '右
-            Dim X3 As Double = CDbl(ZahyouX((ZahyouX.Count - 1)))
+            Dim X3 As Double = ZahyouX(ZahyouX.Count - 1)
             Dim Y3 As Double = Y00 + Val(.TextBox2.Text)
 
             '右更に右
-            Dim X30 As Double = CDbl(ZahyouX((ZahyouX.Count - 1)))
+            Dim X30 As Double = ZahyouX(ZahyouX.Count - 1)
             Dim Y30 As Double = Y2 - Val(.TextBox3.Text)
             ''元座標
 
@@ -52,16 +52,16 @@ Partial Public Class Form2
                 ' The layer is the selected index in lowercase hex, so index 10 writes "lya". With
                 ' nothing selected, no layer command is written and the current layer stays in
                 ' effect.
-                strWriteBuff.Append("ly" & StrConv(Hex((.ComboBox21.SelectedIndex)), vbLowerCase, 0) & vbCrLf)
+                strWriteBuff.Append("ly" & StrConv(Hex(.ComboBox21.SelectedIndex), vbLowerCase, 0) & vbCrLf)
             End If
 
             '先端線タイプ、色設定
-            strWriteBuff.Append("lc" & CStr(.ComboBox5.SelectedIndex + 1) & vbCrLf)
-            strWriteBuff.Append("lt" & CStr(.ComboBox6.SelectedIndex + 1) & vbCrLf)
+            strWriteBuff.Append("lc" & .ComboBox5.SelectedIndex + 1 & vbCrLf)
+            strWriteBuff.Append("lt" & .ComboBox6.SelectedIndex + 1 & vbCrLf)
 
             'シリンダー縦線(左)先端
             If .TextBox15.Text <> "" Then
-                strWriteBuff.Append((X0 - (Val(.TextBox15.Text))) & " " & Y0 & " " & (X00 - (Val(.TextBox15.Text))) & " " & Y00 & vbCrLf)
+                strWriteBuff.Append((X0 - Val(.TextBox15.Text)) & " " & Y0 & " " & (X00 - Val(.TextBox15.Text)) & " " & Y00 & vbCrLf)
             End If
 
             'シリンダー縦線(左)
@@ -83,17 +83,17 @@ Partial Public Class Form2
             ' This layer change comes after the outline, so the outline goes on ComboBox21's layer
             ' and the following extension line goes on ComboBox20's layer.
             If .ComboBox20.SelectedIndex <> -1 Then
-                strWriteBuff.Append("ly" & StrConv(Hex((.ComboBox20.SelectedIndex)), vbLowerCase, 0) & vbCrLf)
+                strWriteBuff.Append("ly" & StrConv(Hex(.ComboBox20.SelectedIndex), vbLowerCase, 0) & vbCrLf)
             End If
 
 
             If .CheckBox11.Checked Then
-                strWriteBuff.Append("lt" & CStr(.ComboBox11.SelectedIndex + 1) & vbCrLf)
-                strWriteBuff.Append("lc" & CStr(.ComboBox12.SelectedIndex + 1) & vbCrLf)
+                strWriteBuff.Append("lt" & .ComboBox11.SelectedIndex + 1 & vbCrLf)
+                strWriteBuff.Append("lc" & .ComboBox12.SelectedIndex + 1 & vbCrLf)
                 ' Val turns an empty TextBox14 or TextBox15 into 0, so this line needs no
                 ' empty-text guard. It runs from the left offset minus dblNobashi at Y00 to the
                 ' right offset plus dblNobashi at Y10.
-                strWriteBuff.Append((X00 - (Val(.TextBox15.Text)) - dblNobashi) & " " & Y00 & " " & (X10 + (Val(.TextBox14.Text)) + dblNobashi) & " " & Y10 & vbCrLf)
+                strWriteBuff.Append((X00 - Val(.TextBox15.Text) - dblNobashi) & " " & Y00 & " " & (X10 + Val(.TextBox14.Text) + dblNobashi) & " " & Y10 & vbCrLf)
             End If
 
         End With
@@ -189,39 +189,30 @@ Partial Public Class Form2
         ' Spacing between the hole positions along X.
         Dim dblInterval_X As Double = 1000
 
-        Dim X2 As Integer
-        Dim X1 As Double
+        Dim intCount As Integer
+        Dim dblMargin As Double
 
         Dim base_Dist As Double     '開始始点から始点までの距離
 
-        Dim X3 As Double
-
-        Dim kiten_Dist As Double
-
         base_Dist = dblEnd_X1 - dblStart_X1     ' X 軸
 
-        X2 = Int(base_Dist / dblInterval_X)
-        X3 = base_Dist Mod dblInterval_X
+        intCount = Int(base_Dist / dblInterval_X)
 
-        ' A length of 1000 or less has no point between the ends, so X1 is not needed.
+        ' A length of 1000 or less has no point between the ends, so dblMargin is not needed.
         If base_Dist <= dblInterval_X Then
             'バレット一個もない
         Else
-            ' Worked example: start 0 and end 3500 give X2 = 3 and a remainder of 500, so X1 =
+            ' Worked example: start 0 and end 3500 give intCount = 3, so dblMargin =
             ' (3500 - 1000 * 2) / 2 = 750. The points become 0, 750, 1750, 2750 and 3500, with 750
             ' of margin at each end.
-            X1 = (base_Dist - dblInterval_X * (X2 - 1)) / 2
+            dblMargin = (base_Dist - dblInterval_X * (intCount - 1)) / 2
         End If
-
-        With Me
-            kiten_Dist = CDbl(ZahyouY(0) + (Val(.TextBox13.Text)))
-        End With
 
         Buraket_Coordinates.Add(dblStart_X1)
 
         ' A length of 1000 or less adds only the start and end points.
         If base_Dist > dblInterval_X Then
-            Buraket_Coordinates.Add(dblStart_X1 + X1)
+            Buraket_Coordinates.Add(dblStart_X1 + dblMargin)
 
             ' Buraket_Coordinates(1) is the point just added only if the list was empty on entry.
             ' This method only appends and never clears the list. The loop variable is not used.
@@ -253,16 +244,13 @@ Partial Public Class Form2
 
         Dim flg_Sen_LColor As String
         Dim flg_Sen_LType As String
-        Dim strTemp As String
 
         flg_Sen_LColor = ""
         flg_Sen_LType = ""
 
-        strTemp = ""
-
         ' A line type above 2 is also written once before any element.
         If intLineType > 2 Then
-            strWriteBuff.Append("lt" & CStr(intLineType) & vbCrLf)
+            strWriteBuff.Append("lt" & intLineType & vbCrLf)
         End If
 
         With Data
@@ -288,7 +276,7 @@ Partial Public Class Form2
                     If intLineColor = 0 Then
                         strWriteBuff.Append("lc" & flg_Sen_LColor & vbCrLf)
                     Else
-                        strWriteBuff.Append("lc" & CStr(intLineColor) & vbCrLf)
+                        strWriteBuff.Append("lc" & intLineColor & vbCrLf)
                     End If
 
                 End If
@@ -297,7 +285,7 @@ Partial Public Class Form2
                     If intLineType = 0 Then
                         strWriteBuff.Append("lt" & flg_Sen_LType & vbCrLf)
                     Else
-                        strWriteBuff.Append("lt" & CStr(intLineType) & vbCrLf)
+                        strWriteBuff.Append("lt" & intLineType & vbCrLf)
                     End If
                 End If
 
@@ -306,7 +294,7 @@ Partial Public Class Form2
             Next
 
             '円弧出力
-            If UBound(.JwcTempData.SudtEnko) <> Nothing Then
+            If UBound(.JwcTempData.SudtEnko) <> 0 Then
                 '円弧データの出力
                 For i = 1 To UBound(.JwcTempData.SudtEnko)
                     dblTempX1 = .JwcTempData.SudtEnko(i).dblX1 + dbl_X + dblOffSetX
@@ -323,7 +311,7 @@ Partial Public Class Form2
                         If intLineColor = 0 Then
                             strWriteBuff.Append("lc" & flg_Sen_LColor & vbCrLf)
                         Else
-                            strWriteBuff.Append("lc" & CStr(intLineColor) & vbCrLf)
+                            strWriteBuff.Append("lc" & intLineColor & vbCrLf)
                         End If
                     End If
 
@@ -332,7 +320,7 @@ Partial Public Class Form2
                         If intLineType = 0 Then
                             strWriteBuff.Append("lt" & flg_Sen_LType & vbCrLf)
                         Else
-                            strWriteBuff.Append("lt" & CStr(intLineType) & vbCrLf)
+                            strWriteBuff.Append("lt" & intLineType & vbCrLf)
                         End If
 
                     End If

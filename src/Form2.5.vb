@@ -163,9 +163,7 @@ Public Class GetJwwRegistColor
         If GetRegistry() = True Then
             Return True
         Else
-            ' Nothing converts to False for a Boolean, so the result is False when the key is
-            ' missing.
-            Return Nothing
+            Return False
         End If
     End Function
 

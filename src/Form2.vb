@@ -1,5 +1,3 @@
-Imports S_tenkai.Form1
-
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 
