@@ -206,7 +206,7 @@ Public Class jwc_tenp_read
         Dim flgHope_Header As Boolean
         Dim flgMoji_Header As Boolean
         Dim flgPen As Boolean
-        Dim intStatus As Boolean
+        Dim blnStatus As Boolean
         JwcTempData = New JwcData
         JwcTempData.SudtHeader.Initialize()
         JwcTempData.Initialize_Array()
@@ -394,7 +394,7 @@ Public Class jwc_tenp_read
             Loop
             FileClose()
             ' Reached only if no line raised an exception.
-            intStatus = True
+            blnStatus = True
         Catch ex As System.Exception
             MessageBox.Show(ex.Message)
         Finally
@@ -402,7 +402,7 @@ Public Class jwc_tenp_read
             ' the exception path.
             FileClose()
         End Try
-        Jwc_Temp_Get = intStatus
+        Jwc_Temp_Get = blnStatus
     End Function
 
     '---------------------------------------------
