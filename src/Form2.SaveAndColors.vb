@@ -160,11 +160,7 @@ Public Class GetJwwRegistColor
     Public JwwColorType As ColorInformation
 
     Public Function GetColor() As Boolean
-        If GetRegistry() = True Then
-            Return True
-        Else
-            Return False
-        End If
+        Return GetRegistry()
     End Function
 
     Public Function GetRegistry() As Boolean
